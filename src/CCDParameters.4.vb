@@ -26,7 +26,7 @@ Partial Public Class CCDParameters
     Private Shared li2 As Integer
     Private Shared lixx As String
     Private Shared fehler As Integer
-    Private Shared tset() As String
+    Private Shared tset(1000) As String
 
     Private Sub ListBox1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ListBox1.SelectedIndexChanged
         Dim i As Long

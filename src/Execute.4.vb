@@ -1,6 +1,18 @@
 Partial Public Class Execute
     Inherits System.Windows.Forms.Form
 
+    Private Shared tset(1000) As String
+
+    ''' <summary>
+    ''' Keeps the running maximum of Len(z50) in laenge. Shorter lines leave laenge unchanged.
+    ''' </summary>
+    Private Sub laengex()
+        lae = Len(z50)
+        If lae > laenge Then
+            laenge = lae
+        End If
+    End Sub
+
     Private Sub But_Print_Click(sender As Object, e As EventArgs)
         SerialB = DateTime.Now
         ' "hh" is the 12-hour clock, so 14:05:09 becomes 02-05-09.

@@ -1,5 +1,4 @@
 Imports System.Drawing.Printing
-Imports System.String
 Imports WinSCP
 
 Partial Public Class Monthly

@@ -204,7 +204,7 @@ Partial Public Class NEOPlanner
 
     End Sub
 
-    Private Sub Main_Load() Handles MyBase.Load
+    Private Sub Main_Load()
 
         neodisccall = " "
         windowsversion = My.Computer.Info.OSVersion
@@ -265,7 +265,7 @@ Partial Public Class NEOPlanner
         ' neoset records whether the settings folder existed before this start, so declining a
         ' license deletes only a folder this run created.
         neoset = 0
-        ordners = "c:\neosettings\"
+        ordners = "C:\neosettings\"
 
         If IO.Directory.Exists(ordners) Then
             neoset = 1
@@ -405,7 +405,7 @@ Partial Public Class NEOPlanner
                 End If
 
                 '  settingsfiles
-                ordners = "c:\neosettings\"
+                ordners = "C:\neosettings\"
 
                 ladenfiles()
 
@@ -425,7 +425,7 @@ Partial Public Class NEOPlanner
 
         ' admin check end
         SelectObservatoryToolStripMenuItem.Enabled = False
-        ordners = "c:\neosettings\"
+        ordners = "C:\neosettings\"
 
         If IO.File.Exists(RTrim(ordners) & "settings.dat") Then
             ordnerset = RTrim(ordners) & "settings.dat"

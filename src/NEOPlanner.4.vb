@@ -13,52 +13,6 @@ Imports System.ServiceProcess
 Partial Public Class [NEOPlanner]
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents StatusLbl1 As System.Windows.Forms.ToolStripStatusLabel
-    Friend WithEvents SelectObservatoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-
-    Shared restartx As Boolean
-    Shared set80 As String
-    Shared d As Integer
-    Shared z1 As Integer
-    Shared run As Integer
-    Public pfeil As String
-    Shared enterx As Integer
-    Shared ordner As String
-    Shared ordnerarchiv As String
-    Shared ordners As String
-    Shared ordnerset As String
-    Shared s_obslist As String
-    Shared s_obscode As String
-    Shared s_obsactiv As String
-    Shared s_obsselect As String
-    Shared ladenerlaubt As String
-    Shared s_latitude As String
-    Shared s_longitude As String
-    Shared sUrl As String
-    Shared response As String
-    Shared SerialB As Date
-    Shared vgldat2 As String
-    Public raclette As String
-    Shared trenn As String
-    Public bogen As String
-    Public muss As String
-    Public beule As String
-    Public bande As String
-    Public spessart As String
-    Public clara As String
-    Public lucas As String
-    Public corona As String
-    Public leberwurst As String
-    Public besserwisser As String
-    Public ati As String
-    Public basta As String
-    Public buggi As String
-    Public susi As String
-    Public tablette As String
-    Public brause As String
-    Public ordnerpapa As String
-    Public hardware As String
-    Public hwlog As String
 
     Sub ladenfiles()
         s_obslist = ""

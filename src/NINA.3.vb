@@ -148,7 +148,7 @@ L2:
         vgldat2 = Format(SerialB, "yyyy-MM-dd-hh-mm-ss")
         ' This captures whichever form is active. When the button on this window is clicked, that
         ' is this window.
-        Dim form = Form.ActiveForm
+        Dim form As Form = Form.ActiveForm
         Using bmp = New Bitmap(form.Width, form.Height)
             ' Width and Height are the outer size, so the capture includes the border and title
             ' bar.

@@ -90,6 +90,7 @@ Partial Public Class Object_Information
             a1(a) = z225
         End While
         sr.Close()
+        MPCORB1 = a
         '--- NEOCP Object list ------------------
         If neocpchk Then
             ' nc and bo need at least 401 slots. Clearing blanks entries left from an earlier,

@@ -308,12 +308,9 @@ Partial Public Class Object_Information
     Private Shared ordner7 As String
     Private Shared ordnerplanning As String
     Private Shared ordnerorch As String
-    Private Shared ordnerarchiv As String
     Private Shared ordnerset As String
-    Private Shared ordnerupload As String
     Private Shared s1 As String
     Private Shared s10 As String
-    Private Shared sdummy As String
     Private Shared sdummy2 As String
     ''' <summary>
     ''' These public fields are per instance, so each window can carry its own object name and
@@ -325,7 +322,6 @@ Partial Public Class Object_Information
     Private Shared laenge As Integer
     Private Shared httpcode As String
     Private Shared sBuffer As String
-    Private Shared sUrl As String
     Private Shared response As String
     Private Shared raclette As String
     Private Shared bogen As String
@@ -374,6 +370,10 @@ Partial Public Class Object_Information
     ''' a1, b1, c1, d1, nc and bo share the upper bound 400 (401 entries each).
     ''' </summary>
     Private Shared a1(400) As String
+    ' The template's line count, the bound of every scan over a1.
+    Private Shared MPCORB1 As Integer
+
+    Delegate Sub procedureAktObs()
     Private Shared b1(400) As String
     Private Shared c1(400) As String
     Private Shared d1(400) As String

@@ -81,7 +81,7 @@ Public Class obslist
 
         ' This must run after Laden. Laden fills tset with the observatory file, and this pass
         ' overwrites it with settings.dat, which But_confirm writes back.
-        ordners = "c:\neosettings\"
+        ordners = "C:\neosettings\"
         ordner = RTrim(ordners) & "settings.dat"
         datei1 = New FileStream(ordner, FileMode.Open)
         read2 = New StreamReader(datei1)

@@ -1,0 +1,7 @@
+Partial Public Class Execute
+    Inherits System.Windows.Forms.Form
+
+    Public Sub RefreshExecutex()
+    End Sub
+
+End Class
