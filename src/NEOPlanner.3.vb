@@ -32,6 +32,7 @@ Partial Public Class NEOPlanner
 
 
     Private Shared sdummy As String
+    Private beendet As Boolean
 
 
     Public Sub codes()
@@ -76,6 +77,9 @@ Partial Public Class NEOPlanner
     ''' upload and the updater start do not depend on that check.
     ''' </summary>
     Private Sub NeoPlanner_FormClosing(sender As Object, ex As FormClosingEventArgs) Handles Me.FormClosing
+        ' Application.Exit at the end raises FormClosing once more: the program ends once.
+        If beendet Then Exit Sub
+        beendet = True
 
         If hardok = 1 And done = "done" Then
 
@@ -253,8 +257,11 @@ Partial Public Class NEOPlanner
             ' happens only while the Updating form still exists, is visible and has loadupdater
             ' set.
             Dim deinProzess As New Process()
-            deinProzess.StartInfo.FileName = "C:\neosettings\NeoPlannerUpdater.exe"
-            deinProzess.StartInfo.Arguments = ordnerset
+            ' A full path without the shell and a quoted argument start the same program with the
+            ' same argument on Windows, and let Mono find it and keep the backslashes.
+            deinProzess.StartInfo.FileName = IO.Path.GetFullPath("C:\neosettings\NeoPlannerUpdater.exe")
+            deinProzess.StartInfo.Arguments = Chr(34) & ordnerset & Chr(34)
+            deinProzess.StartInfo.UseShellExecute = False
             deinProzess.Start()
 
         Else

@@ -35,7 +35,7 @@ Partial Public Class [NEOPlanner]
         ' hier die liste der files zum auto down / update laden - start
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/Neo Planner.exe"
-            ordner = "C:/neosettings/Neo Planner.exe"
+            ordner = "C:\neosettings\Neo Planner.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -45,7 +45,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/update_CometasObs_vbparm.exe"
-            ordner = "C:/neosettings/update_CometasObs_vbparm.exe"
+            ordner = "C:\neosettings\update_CometasObs_vbparm.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -55,7 +55,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/MPCephemLoad.exe"
-            ordner = "C:/neosettings/MPCephemLoad.exe"
+            ordner = "C:\neosettings\MPCephemLoad.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -65,7 +65,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeocpLoad.exe"
-            ordner = "C:/neosettings/NeocpLoad.exe"
+            ordner = "C:\neosettings\NeocpLoad.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -75,7 +75,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeoelementsLoad.exe"
-            ordner = "C:/neosettings/NeoelementsLoad.exe"
+            ordner = "C:\neosettings\NeoelementsLoad.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -85,7 +85,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeoelementsselectLoad.exe"
-            ordner = "C:/neosettings/NeoelementsselectLoad.exe"
+            ordner = "C:\neosettings\NeoelementsselectLoad.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -95,7 +95,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeoelementssortLoad.exe"
-            ordner = "C:/neosettings/NeoelementssortLoad.exe"
+            ordner = "C:\neosettings\NeoelementssortLoad.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -105,7 +105,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/OrchestratescriptLoad.exe"
-            ordner = "C:/neosettings/OrchestratescriptLoad.exe"
+            ordner = "C:\neosettings\OrchestratescriptLoad.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -116,7 +116,7 @@ Partial Public Class [NEOPlanner]
 
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeoPlannerUpdater.exe"
-            ordner = "C:/neosettings/NeoPlannerUpdater.exe"
+            ordner = "C:\neosettings\NeoPlannerUpdater.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -127,7 +127,7 @@ Partial Public Class [NEOPlanner]
 
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/WinSCP.exe"
-            ordner = "C:/neosettings/WinSCP.exe"
+            ordner = "C:\neosettings\WinSCP.exe"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -137,7 +137,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/WinSCPnet.dll"
-            ordner = "C:/neosettings/WinSCPnet.dll"
+            ordner = "C:\neosettings\WinSCPnet.dll"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -147,7 +147,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/Newtonsoft.Json.dll"
-            ordner = "C:/neosettings/Newtonsoft.Json.dll"
+            ordner = "C:\neosettings\Newtonsoft.Json.dll"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default
@@ -157,7 +157,7 @@ Partial Public Class [NEOPlanner]
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/Newtonsoft.Json.xml"
-            ordner = "C:/neosettings/Newtonsoft.Json.xml"
+            ordner = "C:\neosettings\Newtonsoft.Json.xml"
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
         Catch ex As Exception
             Cursor = Cursors.Default

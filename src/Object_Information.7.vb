@@ -129,7 +129,7 @@ Partial Public Class Object_Information
         'Kopf und Ende einlesen
 
         sUrl = "https://www.sky-site.example/Neoplanner/neoplanner_http_vorlage2_obs.txt"
-        ordner = "C:/neosettings/neoplanner_http_vorlage2_obs.txt"
+        ordner = "C:\neosettings\neoplanner_http_vorlage2_obs.txt"
 
         ' The parameters are showUI False, a 50000 ms timeout and overwrite True. A failed
         ' download throws out of this handler after the archive files are already written.

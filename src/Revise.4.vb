@@ -90,7 +90,7 @@ Partial Public Class Revise
             Exit Sub
         End If
         sUrl = "https://www.templates-host.example/Neoplanner/neoplanner_http_vorlage_obs.txt"
-        ordner = "C:/neosettings/neoplanner_http_vorlage_obs.txt"
+        ordner = "C:\neosettings\neoplanner_http_vorlage_obs.txt"
         ' The template is fetched on every run and overwrites the local copy, with a 50 s timeout;
         ' a failure here is not caught and leaves the handler.
         My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)

@@ -248,79 +248,79 @@ ende:
 
             sUrl = "https://www.updates-host.example/Neoplanner/Neo Planner.exe"
 
-            ordner = "C:/neosettings/Neo Plannernew.exe"
+            ordner = "C:\neosettings\Neo Plannernew.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/update_CometasObs_vbparm.exe"
 
-            ordner = "C:/neosettings/update_CometasObs_vbparm_new.exe"
+            ordner = "C:\neosettings\update_CometasObs_vbparm_new.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/MPCephemLoad.exe"
 
-            ordner = "C:/neosettings/MPCephemLoad_new.exe"
+            ordner = "C:\neosettings\MPCephemLoad_new.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/NeocpLoad.exe"
 
-            ordner = "C:/neosettings/NeocpLoad_new.exe"
+            ordner = "C:\neosettings\NeocpLoad_new.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/NeoelementsLoad.exe"
 
-            ordner = "C:/neosettings/NeoelementsLoad_new.exe"
+            ordner = "C:\neosettings\NeoelementsLoad_new.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/NeoelementsselectLoad.exe"
 
-            ordner = "C:/neosettings/NeoelementsselectLoad_new.exe"
+            ordner = "C:\neosettings\NeoelementsselectLoad_new.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/NeoelementssortLoad.exe"
 
-            ordner = "C:/neosettings/NeoelementssortLoad_new.exe"
+            ordner = "C:\neosettings\NeoelementssortLoad_new.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/OrchestratescriptLoad.exe"
 
-            ordner = "C:/neosettings/orchestratescriptLoad_new.exe"
+            ordner = "C:\neosettings\orchestratescriptLoad_new.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/NeoPlannerUpdater.exe"
 
-            ordner = "C:/neosettings/NeoPlannerUpdater.exe"
+            ordner = "C:\neosettings\NeoPlannerUpdater.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/Newtonsoft.Json.dll"
 
-            ordner = "C:/neosettings/Newtonsoft.Json.dll"
+            ordner = "C:\neosettings\Newtonsoft.Json.dll"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/Newtonsoft.Json.xml"
 
-            ordner = "C:/neosettings/Newtonsoft.Json.xml"
+            ordner = "C:\neosettings\Newtonsoft.Json.xml"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/WinSCP.exe"
 
-            ordner = "C:/neosettings/WinSCP.exe"
+            ordner = "C:\neosettings\WinSCP.exe"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 
             sUrl = "https://www.updates-host.example/Neoplanner/WinSCPnet.dll"
 
-            ordner = "C:/neosettings/WinSCPnet.dll"
+            ordner = "C:\neosettings\WinSCPnet.dll"
 
             My.Computer.Network.DownloadFile(sUrl, ordner, "", "", False, 50000, True)
 

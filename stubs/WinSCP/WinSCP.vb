@@ -84,11 +84,13 @@ Namespace WinSCP
             End If
             If files.Length = 0 Then result.Failures.Add(New SessionException("File not found: " & localPath))
             For Each f In files
-                Dim destination = If(target.EndsWith("/"), target & Path.GetFileName(f), target)
+                ' The name after the last separator of either kind, as Windows takes it.
+                Dim name = f.Substring(Math.Max(f.LastIndexOf("\"c), f.LastIndexOf("/"c)) + 1)
+                Dim destination = If(target.EndsWith("/"), target & name, target)
                 Directory.CreateDirectory(Path.GetDirectoryName(destination))
                 File.Copy(f, destination, True)
                 If remove Then File.Delete(f)
-                result.Transfers.Add(New TransferEventArgs With {.FileName = f, .Destination = destination})
+                result.Transfers.Add(New TransferEventArgs With {.FileName = f, .Destination = If(remotePath.EndsWith("/"), remotePath & name, remotePath)})
             Next
             Return result
         End Function
@@ -100,7 +102,7 @@ Namespace WinSCP
             If Directory.Exists(folder) Then
                 For Each f In Directory.GetFiles(folder, Path.GetFileName(target))
                     File.Delete(f)
-                    result.Removals.Add(New RemovalEventArgs With {.FileName = f})
+                    result.Removals.Add(New RemovalEventArgs With {.FileName = remotePath.Substring(0, remotePath.LastIndexOf("/"c) + 1) & Path.GetFileName(f)})
                 Next
             End If
             Return result

@@ -119,14 +119,41 @@ Public Class Harness
         Return Directory.GetFiles("sftp", "*", SearchOption.AllDirectories).Select(Function(f) Path.GetFileName(f)).ToArray()
     End Function
 
-    ''' <summary>Copies the loader stand-in to C:\neosettings\name.</summary>
+    ''' <summary>
+    ''' Copies the loader stand-in to C:\neosettings\name, and where Mono starts it from: Mono turns
+    ''' the backslashes of a program's path into folders.
+    ''' </summary>
     Public Sub Loader(name As String)
+        Directory.CreateDirectory("C:/neosettings")
         File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Loader.exe"), "C:\neosettings\" & name, True)
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Loader.exe"), "C:/neosettings/" & name, True)
     End Sub
 
     Public Function LoaderLog() As String()
         Return If(File.Exists("loader.log"), File.ReadAllLines("loader.log"), New String() {})
     End Function
+
+    ''' <summary>
+    ''' The main window's default instance as the licence check leaves it when it passes (the check
+    ''' itself is its Load, which the tests never run): settings folder, separators, hidden strings.
+    ''' </summary>
+    Public Function Main() As NEOPlanner
+        Dim f = Neo_Planner.My.MyProject.Forms.NEOPlanner
+        SetField(f, "ordners", "C:\neosettings\")
+        SetField(f, "trenn", ":")
+        CallPrivate(f, "Codes2")
+        CallPrivate(f, "codes")
+        f.hardok = 1
+        Return f
+    End Function
+
+    ''' <summary>Shows a form without running its Load handlers.</summary>
+    Public Shared Sub ShowWithoutLoad(f As Form)
+        Dim key = GetType(Form).GetField("LoadEvent", BindingFlags.Static Or BindingFlags.NonPublic).GetValue(Nothing)
+        Dim events = CType(GetType(ComponentModel.Component).GetProperty("Events", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(f), ComponentModel.EventHandlerList)
+        events.RemoveHandler(key, events(key))
+        f.Show()
+    End Sub
 
     ''' <summary>Calls a member the form keeps private, as the program itself does.</summary>
     Public Shared Function CallPrivate(target As Object, name As String, ParamArray args As Object()) As Object
