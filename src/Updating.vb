@@ -109,7 +109,7 @@ Public Class Updating
                 StatusLbl1.Text = "Save the settings for Folder and file structure first, please!"
                 MessageBox.Show("Save the settings For Folder And file Structure first, please!")
                 Call settolese2.Close()
-                fehler = 0
+                fehler = 1
                 GoTo ende3
             End If
 

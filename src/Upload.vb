@@ -23,7 +23,6 @@ Public Class Upload
             ordnerupload = Monthly.ordnerupload
             bande = Monthly.ordneruploadhttp
             Call UploadInt()
-            Me.Close()
 
         End If
         Me.Close()
