@@ -150,7 +150,6 @@ Partial Public Class CCDParameters
 
                     set80 = "<camera5>camera #5                                                              "
                     s_cam5 = "camera #5"
-                    ListBox1.Items.Add(s_cam5)
                     i1 = i1 + 1
                     tset(i1) = set80
                 Else

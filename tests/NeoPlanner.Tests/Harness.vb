@@ -8,12 +8,13 @@ Imports System.Threading
 ''' The one helper of every test. Each test runs on a thread of its own (so the forms' default
 ''' instances are new) in a fresh working folder: C:\neosettings\... files are files of that folder,
 ''' the station's folders are "./" paths inside it, web/ is served by the web stand-in and sftp/ is
-''' the SFTP stand-in's server. Every dialog is answered (Answers, else OK) and its text kept in Said.
+''' the SFTP stand-in's server. Every dialog is answered (Answers, else OK) and its text kept in Said; an input box gets the next of Typed.
 ''' </summary>
 Public Class Harness
     Public ReadOnly Folder As String
     Public ReadOnly Said As New List(Of String)
     Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Typed As New Queue(Of String)
     Private WithEvents Answerer As New Windows.Forms.Timer With {.Interval = 40}
 
     Private Sub New()
@@ -56,6 +57,9 @@ Public Class Harness
             If f.Modal AndAlso f.Visible Then
                 Dim text = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
                 Said.Add(If(text Is Nothing, f.Text, CStr(text.GetValue(f))))
+                For Each box In f.Controls.OfType(Of TextBox)()
+                    If Typed.Count > 0 Then box.Text = Typed.Dequeue()
+                Next
                 f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
             End If
         Next
