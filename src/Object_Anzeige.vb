@@ -592,7 +592,7 @@ Public Class Object_Anzeige
         Monthly_Details.ursprungobs = "   "
         Monthly_Details.ursprungmth = "   "
 
-        monatstart = vgldatpub + ".01" : Mid(monatstart, 6, 2) = "01"
+        monatstart = vgldatpub + ".01"
         sdummy = Mid(vgldatpub, 6, 2)
 
         If sdummy = "01" Or sdummy = "03" Or sdummy = "05" Or sdummy = "07" Or sdummy = "08" Or sdummy = "10" Or sdummy = "12" Then
