@@ -38,7 +38,7 @@ Public Class Monthly_Details
         For Each titel In {"#", "Object", "Designation", "Date", "MPEC", "Observations"}
             ListView.Columns.Add(titel, If(titel = "MPEC", 300, 100))
         Next
-        Dim ordner7 = Beobachtungsordner()
+        Dim ordner7 = Ordner("<downobs>")
         Dim zeilen As New Dictionary(Of String, ListViewItem)
         For n = 0 To (bis - von).Days
             Dim datei = ordner7 & "MPEC_" & Format(von.AddDays(n), "yyyy_MM_dd") & ".txt"
@@ -63,21 +63,6 @@ Public Class Monthly_Details
             Next
         Next
     End Sub
-
-    ''' <summary>The station folder of the MPEC day files: drive, base folder and &lt;downobs&gt;.</summary>
-    Private Shared Function Beobachtungsordner() As String
-        Dim obs = "   "
-        For Each set80 In IO.File.ReadAllLines("C:\neosettings\settings.dat")
-            If Mid(set80, 1, 9) = "<obslist>" Then obs = Mid(set80, 78, 3)
-        Next
-        Dim s_drive = "", s_basefolder = "", s_downobs = ""
-        For Each set80 In IO.File.ReadAllLines(If(obs = "   ", "C:\neosettings\settings.dat", "C:\neosettings\settings_" & RTrim(obs) & ".dat"))
-            If Mid(set80, 1, 7) = "<drive>" Then s_drive = Mid(set80, 8, 10)
-            If Mid(set80, 1, 12) = "<basefolder>" Then s_basefolder = Mid(set80, 13, 20)
-            If Mid(set80, 1, 9) = "<downobs>" Then s_downobs = Mid(set80, 10, 20)
-        Next
-        Return RTrim(s_drive) & RTrim(s_basefolder) & RTrim(s_downobs)
-    End Function
 
     ''' <summary>
     ''' The MPC's packed designation (columns 1-12 of an observation) as it is written out: a

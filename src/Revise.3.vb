@@ -312,8 +312,11 @@ Partial Public Class Revise
 
         Try                                                                                         'Starte OrchestratescriptLoad.exe (Kopie von Kopie Konsole.exe)
             Dim p As New Process
-            p.StartInfo.FileName = "C:\neosettings\OrchestratescriptLoad.exe"
-            p.StartInfo.Arguments = ordnerset
+            ' A full path without the shell and a quoted argument start the same program with the
+            ' same argument on Windows, and let Mono find it and keep the backslashes.
+            p.StartInfo.FileName = IO.Path.GetFullPath("C:\neosettings\OrchestratescriptLoad.exe")
+            p.StartInfo.Arguments = Chr(34) & ordnerset & Chr(34)
+            p.StartInfo.UseShellExecute = False
             p.Start()
             ' The form waits here until the script exits.
             p.WaitForExit()

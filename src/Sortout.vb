@@ -407,6 +407,10 @@ Public Class Sortout
         workingarea()
         Refresh()
     End Sub
+    Private Sub But_explanations_Click(sender As Object, e As EventArgs) Handles But_explanations.Click
+        Help.ShowHelp(Me, "https://www.observatory.example/neoplanner_sortout.htm")
+    End Sub
+
     Public Sub RefreshSortout()
         ' This can be called from another thread. Laden and Liste_fuellen set control properties,
         ' so the call is moved to the UI thread. The window height is not recalculated here.
