@@ -72,6 +72,8 @@ Public Class Object_Anzeige
             checkMPEC = Monthly_Details.checkMPEC
         ElseIf Observations.IsDisposed = False AndAlso Observations.Visible = True Then
             checkMPEC = Observations.checkMPEC
+        ElseIf MPCAT_Details.IsDisposed = False AndAlso MPCAT_Details.Visible = True Then
+            checkMPEC = MPCAT_Details.checkMPEC
         End If
 
         ' Setze CheckBox_MPEC entsprechend dem Wert von checkMPEC

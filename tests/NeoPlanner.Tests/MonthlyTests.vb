@@ -13,17 +13,22 @@ Public Class MonthlyTests
         h.Settings("K87", " ", Harness.Line("<WAmonthl>", "0900"))
         h.ObsCodes("K87 Danish Observatory", "G96 Mt. Lemmon")
         File.WriteAllLines("neo/ast/ObsCodesWiki.txt", {"K87 Germany", "G96 United States"})
-        File.WriteAllLines("neo/obs/MPEC_2024_05_01.txt", {
-            "Betreff: MPEC 2024-J01 : 2024 JA1", "M.P.E.C. 2024-J01", "2024 JA1", "Observer details:", "K87 Danish Observatory.", "Ephemeris:",
-            Obs("     K24J01A", "*", "K87"), Obs("     K24J01A", " ", "K87"), Obs("     K24J01A", " ", "G96"), Space(17),
-            "New observations:", Obs("     K24J01B", " ", "K87"), Obs("01566", " ", "G96"), Space(17),
-            "         OBSERVATIONS AND ORBITS OF COMETS", "filler", Obs("0029P", " ", "K87"), Space(17)})
+        DayOne()
         h.Serve("https://www.sample-site.example/MPEC/MPEC_2024_05_02.txt", Obs("     K24J02B", "*", "G96"))
         h.Main()
         Dim monthly = Neo_Planner.My.MyProject.Forms.Monthly
         monthly.Show()
         Return monthly
     End Function
+
+    ''' <summary>The day file of 2024-05-01: an MPEC, a DOU block and a comet block.</summary>
+    Friend Shared Sub DayOne()
+        File.WriteAllLines("neo/obs/MPEC_2024_05_01.txt", {
+            "Betreff: MPEC 2024-J01 : 2024 JA1", "M.P.E.C. 2024-J01", "2024 JA1", "Observer details:", "K87 Danish Observatory.", "Ephemeris:",
+            Obs("     K24J01A", "*", "K87"), Obs("     K24J01A", " ", "K87"), Obs("     K24J01A", " ", "G96"), Space(17),
+            "New observations:", Obs("     K24J01B", " ", "K87"), Obs("01566", " ", "G96"), Space(17),
+            "         OBSERVATIONS AND ORBITS OF COMETS", "filler", Obs("0029P", " ", "K87"), Space(17)})
+    End Sub
 
     ''' <summary>The calendar shows at opening: a day of May 2024 is chosen, then the month label clicked.</summary>
     Private Shared Sub CountMay(monthly As Neo_Planner.Monthly)

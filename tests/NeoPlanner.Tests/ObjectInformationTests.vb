@@ -1,0 +1,147 @@
+Public Class ObjectInformationTests
+
+    ''' <summary>
+    ''' The plan of the Revise tests with its inputs: the day's asteroid list (dokuneo, today's and
+    ''' yesterday's, as the hour decides), the JPL and ESA lists, the comet's observations, the
+    ''' orbit classes and the NEOCP object's observations on the web stand-in.
+    ''' </summary>
+    Private Shared Function Open(h As Harness, Optional publish As String = " ") As Neo_Planner.Object_Information
+        h.Settings("K87", " ", Harness.Line("<executestart>", "auto"), Harness.Line("<WAobjinf>", "0900"))
+        If publish <> " " Then h.WriteNeo("settings.dat", Harness.Line("<obslist>", "K87".PadRight(60) & "      " & publish & " K87"))
+        h.ObsCodes("K87 Danish Observatory")
+        File.WriteAllLines("neo/plan/orchtemplate.txt", ReviseTests.Plan())
+        Dim doku = {ReviseTests.Zeile(10, "2024 AB1", 25, "01", 30, "   25", 64, "21.3", 70, Format(Date.Today, "yyyy MM dd"), 93, "0.01234", 105, "Apollo ", 125, "3"),
+                    ReviseTests.Zeile(10, "2024 CD2", 25, "01", 30, "   12", 64, "20.1", 70, Format(Date.Today, "yyyy MM dd"), 93, "0.00456", 105, "Aten   ", 125, "5")}
+        File.WriteAllLines("neo/obs/dokuneo_" & Format(Date.Today, "yyyy.MM.dd") & ".txt", doku)
+        File.WriteAllLines("neo/obs/dokuneo_" & Format(Date.Today.AddDays(-1), "yyyy.MM.dd") & ".txt", doku)
+        File.WriteAllLines("neo/ast/JPL_ALL_K87.txt", {ReviseTests.Zeile(3, "2024 AB1", 135, "0.050", 210, "APO")})
+        File.WriteAllLines("neo/comet/C2024A1_obs.txt", {ReviseTests.Zeile(10, "2024 04 30", 30, "K87")})
+        File.WriteAllText("neo/ast/esa_recent_close.txt", "")
+        File.WriteAllText("neo/ast/esa_upcoming_close.txt", "")
+        File.WriteAllText("neo/ast/ESA-2024AB1.txt", "")
+        h.Serve("https://www.planner-data.example/Neoplanner/orbitclasses.txt", String.Join(vbCrLf, {". orbit classes", ReviseTests.Zeile(1, "APO", 9, "Apollo", 35, "asteroid", 50, "Earth-crossing")}))
+        h.Serve("https://cgi.minorplanetcenter.net/cgi-bin/showobsorbs.cgi?Obj=P21abcd&obs=y", "     P21abcd  C2024 05 01.12345612 34 56.78 +12 34 56.7          19.5 V      K87")
+        h.Main()
+        Dim info = Neo_Planner.My.MyProject.Forms.Object_Information
+        info.Show()
+        Return info
+    End Function
+
+    Private Shared Function Rows(info As Neo_Planner.Object_Information) As String()
+        Return info.ListView.Items.Cast(Of ListViewItem)().Select(Function(r) Trim(r.SubItems(1).Text)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub OpeningListsThePlannedObjectsAndWritesTheExport()
+        Harness.Run(Sub(h)
+                        Dim info = Open(h)
+                        Assert.Equal({"2024 AB1", "P21abcd", "C/2024 A1", "Park star 1"}, Rows(info))
+                        Assert.Equal("PARK", info.ListView.Items(3).SubItems(14).Text)
+                        Assert.Equal("0.01234", info.ListView.Items(0).SubItems(8).Text)
+                        Assert.Contains("APO", info.ListView1.Items.Cast(Of ListViewItem)().Select(Function(r) Trim(r.SubItems(1).Text)))
+                        Assert.Equal(4, File.ReadAllLines("neo/archiv/ObjectInformation.txt").Length)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AfterANEOCPCheckTheListTakesTheNEOCPScores()
+        Harness.Run(Sub(h)
+                        h.Serve("https://minorplanetcenter.net/iau/NEO/neocp.txt", ReviseTests.Zeile(1, "P21abcd", 10, " 85", 120, "21.0").TrimEnd())
+                        Dim info = Open(h)
+                        Neo_Planner.My.MyProject.Forms.NEOCPCheck.Show()
+                        Assert.True(File.Exists("neo/plan/bad_objects.txt"))
+                        Assert.Contains("85", info.ListView.Items(1).SubItems(2).Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub SaveListWritesTheFilesAndPublishesThePage()
+        Harness.Run(Sub(h)
+                        Dim page = {"<html><head><title>x</title></head><body>", "<p>Schedule for</p>", "<table>", "<tr>"}.Concat(
+                            Enumerable.Repeat("<td xxxxxxxxxxxxxx>&nbsp;</td>", 20)).Concat({"</tr>", "</table>", "</body></html>"})
+                        h.Serve("https://www.sky-site.example/Neoplanner/neoplanner_http_vorlage2_obs.txt", String.Join(vbCrLf, page))
+                        Dim info = Open(h, "+")
+                        info.Activate()
+                        h.Pump(500)
+                        info.But_Print.PerformClick()
+                        Assert.Single(Directory.GetFiles("neo/archiv", "ObjectInformation_*.jpg"))
+                        Assert.Single(Directory.GetFiles("neo/archiv", "ObjectInformation_*.txt"))
+                        Assert.Equal(5, File.ReadAllLines(Directory.GetFiles("neo/archiv", "ObjectInformation_*.csv").Single()).Length)
+                        Assert.Contains("2024 AB1", File.ReadAllText("neo/archiv/ObjectInformation_K87.htm"))
+                        Assert.Contains("ObjectInformation_K87.htm", h.Uploaded())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MOIDRankingFollowsTheMOIDAndItsSelection()
+        Harness.Run(Sub(h)
+                        Dim info = Open(h)
+                        info.But_MOID.PerformClick()
+                        Dim ranking = Neo_Planner.My.MyProject.Forms.NEORanking
+                        Assert.Equal({"P21abcd", "2024 AB1"}, ranking.ListView.Items.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(1).Text).ToArray())
+                        ranking.ListView.Items(1).Selected = True
+                        Harness.CallPrivate(ranking, "ListView_MouseClick", ranking.ListView, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                        Assert.True(info.ListView.Items(0).Selected)
+                        Assert.False(info.ListView.Items(1).Selected)
+                        info.ListView.Items(0).Selected = False
+                        info.ListView.Items(1).Selected = True
+                        Harness.CallPrivate(info, "ListView_MouseClick", info.ListView, New MouseEventArgs(MouseButtons.Left, 1, 5, 5, 0))
+                        Assert.True(ranking.ListView.Items(0).Selected)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub HeightIsStoredAndTheOrbitTableToggles()
+        Harness.Run(Sub(h)
+                        Dim info = Open(h)
+                        h.Typed.Enqueue("870")
+                        info.But_WA.PerformClick()
+                        Assert.Contains(Harness.Line("<WAobjinf>", "0870"), h.ReadNeo("settings_K87.dat"))
+                        Dim shown = info.ListView1.Visible
+                        info.But_orbit.PerformClick()
+                        Assert.NotEqual(shown, info.ListView1.Visible)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DailyObservationsOpenTheObjectsDetailsAndItsHeightIsStored()
+        Harness.Run(Sub(h)
+                        h.Settings("K87", " ", Harness.Line("<WAobjdet>", "0900"))
+                        MonthlyTests.DayOne()
+                        h.Main()
+                        Dim daily = Neo_Planner.My.MyProject.Forms.Observations
+                        daily.Show()
+                        Assert.Equal({"2024 JA1", "2024 JB1", "29P"}, daily.ListView.Items.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(1).Text).ToArray())
+                        daily.CheckBox_MPEC.Checked = True
+                        daily.ListView.Items(0).Selected = True
+                        Harness.CallPrivate(daily, "ListView_MouseDoubleClick", daily.ListView, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                        Dim anzeige = Neo_Planner.My.MyProject.Forms.Object_Anzeige
+                        Assert.Contains("K87 Danish Observatory.", anzeige.ListView3.Items.Cast(Of ListViewItem)().Select(Function(r) Trim(r.SubItems(1).Text)))
+                        h.Typed.Enqueue("870")
+                        anzeige.But_WA.PerformClick()
+                        Assert.Contains(Harness.Line("<WAobjdet>", "0870"), h.ReadNeo("settings_K87.dat"))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AllObservationsOpenTheObjectsDetailsByKind()
+        Harness.Run(Sub(h)
+                        h.Settings("K87", " ")
+                        MonthlyTests.DayOne()
+                        h.Main()
+                        Dim all = Neo_Planner.My.MyProject.Forms.MPCAT_Details
+                        all.Show()
+                        all.CheckBox_MPEC.Checked = True
+                        Dim kinds As New List(Of String)
+                        For n = 0 To 2
+                            all.ListView.SelectedItems.Clear()
+                            all.ListView.Items(n).Selected = True
+                            Harness.CallPrivate(all, "ListView_MouseDoubleClick", all.ListView, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                            kinds.Add(all.mpecfile)
+                        Next
+                        Assert.Equal({"unnAst", "unnAst", "numCom"}, kinds.ToArray())
+                        Assert.True(Neo_Planner.My.MyProject.Forms.Object_Anzeige.Visible)
+                    End Sub)
+    End Sub
+
+End Class
