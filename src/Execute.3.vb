@@ -6,7 +6,7 @@ Partial Public Class Execute
     ''' The next help click hides it again. The list is always filled before the toggle is checked,
     ''' so on a closing click the new text is built and at once discarded.
     ''' </summary>
-    Private Sub Lbl_vmagneoClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_vmagneoClickx(sender As Object, e As MouseEventArgs) Handles Lbl_vmagneo.MouseClick
         ' Starts at 0 for each text, so the width set below depends only on what laengex sees for
         ' this text.
         laenge = 0
@@ -136,7 +136,7 @@ Partial Public Class Execute
     ''' Help for NEO with provisional designations. It uses the same fill-then-toggle pattern and
     ''' shared flag as the other help handlers.
     ''' </summary>
-    Private Sub Lbl_Neosfromyear_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_Neosfromyear_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_Neosfromyear.MouseClick
 
         laenge = 0
         ListBox1.Height = 407
@@ -196,7 +196,7 @@ Partial Public Class Execute
     ''' Help for including numbered asteroids. It toggles ListBox1 and highlights Lbl_Withnumbered
     ''' when shown.
     ''' </summary>
-    Private Sub Lbl_Withnumbered_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_Withnumbered_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_Withnumbered.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -307,7 +307,7 @@ Partial Public Class Execute
     ''' Help for including NEOCP objects. It toggles ListBox1 and highlights Lbl_withneocp when
     ''' shown.
     ''' </summary>
-    Private Sub Lbl_withneocp_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_withneocp_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_withneocp.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -367,7 +367,7 @@ Partial Public Class Execute
     ''' <summary>
     ''' Help for the Mars-crosser orbit class. The q and a bounds are display text only.
     ''' </summary>
-    Private Sub Lbl_withMCA_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_withMCA_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_withMCA.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -412,7 +412,7 @@ Partial Public Class Execute
     ''' Help for the Jupiter Trojan orbit class. The a and e bounds and the Vmag example are display
     ''' text only.
     ''' </summary>
-    Private Sub Lbl_withTJN_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_withTJN_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_withTJN.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -472,7 +472,7 @@ Partial Public Class Execute
     ''' <summary>
     ''' Help for the orbit class between Jupiter and Neptune. The a bounds are display text only.
     ''' </summary>
-    Private Sub Lbl_withCEN_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_withCEN_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_withCEN.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -516,7 +516,7 @@ Partial Public Class Execute
     ''' <summary>
     ''' Help for the orbit class beyond Neptune. The a bound is display text only.
     ''' </summary>
-    Private Sub Lbl_withTNO_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_withTNO_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_withTNO.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -560,7 +560,7 @@ Partial Public Class Execute
     ''' <summary>
     ''' Help for asteroids on hyperbolic orbits. The e bound is display text only.
     ''' </summary>
-    Private Sub Lbl_withHYP_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_withHYP_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_withHYP.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -601,7 +601,7 @@ Partial Public Class Execute
     ''' Help for the observer's own object list. It toggles ListBox1 and highlights Lbl_own when
     ''' shown.
     ''' </summary>
-    Private Sub Lbl_own_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_own_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_own.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -663,7 +663,7 @@ Partial Public Class Execute
     ''' Help for the planning start time and the &lt;auto&gt; entry. The date format quoted is
     ''' display text only; nothing here parses it.
     ''' </summary>
-    Private Sub Lbl_executestart_MouseClickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_executestart_MouseClickx(sender As Object, e As MouseEventArgs) Handles Lbl_executestart.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -749,7 +749,7 @@ Partial Public Class Execute
     ''' Help for the planning steps. The control highlighted is But_Execute, the button the text
     ''' describes, not the control that was clicked.
     ''' </summary>
-    Private Sub Lbl_hintexe_Clickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_hintexe_Clickx(sender As Object, e As MouseEventArgs) Handles Lbl_hintexe.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -846,7 +846,7 @@ Partial Public Class Execute
     ''' <summary>
     ''' Help for Revise Planning. When shown, it highlights But_Revise rather than the sender.
     ''' </summary>
-    Private Sub Lbl_hintrevise_Clickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_hintrevise_Clickx(sender As Object, e As MouseEventArgs) Handles Lbl_hintrevise.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -902,7 +902,7 @@ Partial Public Class Execute
     ''' Help for the NEOCP Check function. When shown, it highlights But_NEOCPCheck rather than the
     ''' sender.
     ''' </summary>
-    Private Sub Lbl_neocp_Clickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_neocp_Clickx(sender As Object, e As MouseEventArgs) Handles Lbl_neocp.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -952,7 +952,7 @@ Partial Public Class Execute
     ''' Help for the rejected-objects display. When shown, it highlights But_sortout rather than the
     ''' sender.
     ''' </summary>
-    Private Sub Lbl_rejected_Clickx(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_rejected_Clickx(sender As Object, e As MouseEventArgs) Handles Lbl_rejected.MouseClick
         laenge = 0
         ListBox1.Height = 407
         ListBox1.Width = 700
@@ -1000,7 +1000,7 @@ Partial Public Class Execute
     ''' This handler only closes an open help text and never opens one. With nothing shown it does
     ''' nothing.
     ''' </summary>
-    Private Sub Lbl_SB_MouseClickme(sender As Object, e As MouseEventArgs)
+    Private Sub Lbl_SB_MouseClickme(sender As Object, e As MouseEventArgs) Handles Me.MouseClick
         If listboxy = True Then
             listboxy = False
             ListBox1.Items.Clear()
@@ -1012,7 +1012,7 @@ Partial Public Class Execute
     ''' <summary>
     ''' A click on the help list itself closes it, using the same steps as the other closing paths.
     ''' </summary>
-    Private Sub Listbox1Click(sender As Object, e As MouseEventArgs)
+    Private Sub Listbox1Click(sender As Object, e As MouseEventArgs) Handles ListBox1.MouseClick
         If listboxy = True Then
             listboxy = False
             ListBox1.Items.Clear()
@@ -1049,7 +1049,7 @@ Partial Public Class Execute
     ''' <summary>
     ''' The tooltip is shown again on every tick so it follows the pointer.
     ''' </summary>
-    Private Sub Timer1_Tick(sender As Object, e As EventArgs)
+    Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
         ' MousePosition is in screen coordinates.
         Dim cp As Point = MousePosition
         ' Moves the tip 1.5 cursor heights below the pointer so the cursor does not cover it. A 32
@@ -1060,7 +1060,7 @@ Partial Public Class Execute
         ToolTip1.Show(tooltip, Me, PointToClient(cp))
     End Sub
 
-    Private Sub Lbl_camera_Click(sender As Object, e As EventArgs)
+    Private Sub Lbl_camera_Click(sender As Object, e As EventArgs) Handles Lbl_camera.Click
         CCDParameters.Show()
     End Sub
 

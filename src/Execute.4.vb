@@ -13,7 +13,7 @@ Partial Public Class Execute
         End If
     End Sub
 
-    Private Sub But_Print_Click(sender As Object, e As EventArgs)
+    Private Sub But_Print_Click(sender As Object, e As EventArgs) Handles But_Print.Click
         SerialB = DateTime.Now
         ' "hh" is the 12-hour clock, so 14:05:09 becomes 02-05-09.
         vgldat2 = Format(SerialB, "yyyy-MM-dd-hh-mm-ss")

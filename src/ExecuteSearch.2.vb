@@ -10,7 +10,7 @@ Partial Public Class ExecuteSearch
     Private Shared klicken$
     Private Shared vgldat$
 
-    Private Sub Overlap_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Overlap_TextChanged(sender As Object, e As EventArgs) Handles Overlap.TextChanged
         ' Each keystroke clears the status and reruns every check below. Each failing check
         ' overwrites the text, so only the last failing message is shown.
         StatusLbl1.Text = ""
@@ -36,7 +36,7 @@ Partial Public Class ExecuteSearch
             End If
         End If
     End Sub
-    Private Sub Rowsx_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Rowsx_TextChanged(sender As Object, e As EventArgs) Handles Rowsx.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = System.Drawing.Color.Orange
 
@@ -55,7 +55,7 @@ Partial Public Class ExecuteSearch
             End If
         End If
     End Sub
-    Private Sub Columnsx_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Columnsx_TextChanged(sender As Object, e As EventArgs) Handles Columnsx.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = System.Drawing.Color.Orange
 
@@ -74,7 +74,7 @@ Partial Public Class ExecuteSearch
             End If
         End If
     End Sub
-    Private Sub RAx_TextChanged(sender As Object, e As EventArgs)
+    Private Sub RAx_TextChanged(sender As Object, e As EventArgs) Handles RAz.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = System.Drawing.Color.Orange
 
@@ -109,7 +109,7 @@ Partial Public Class ExecuteSearch
             End If
         End If
     End Sub
-    Private Sub Decx_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Decx_TextChanged(sender As Object, e As EventArgs) Handles Decz.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = System.Drawing.Color.Orange
 
@@ -149,7 +149,7 @@ Partial Public Class ExecuteSearch
             Decz.Focus()
         End If
     End Sub
-    Private Sub Executestart_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Executestart_TextChanged(sender As Object, e As EventArgs) Handles Executestart.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = System.Drawing.Color.Orange
 
@@ -179,7 +179,7 @@ Partial Public Class ExecuteSearch
             End If
         End If
     End Sub
-    Private Sub Exptime_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Exptime_TextChanged(sender As Object, e As EventArgs) Handles exptime.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = System.Drawing.Color.Orange
 
@@ -208,7 +208,7 @@ Partial Public Class ExecuteSearch
             exptime.Focus()
         End If
     End Sub
-    Private Sub numimg_TextChanged(sender As Object, e As EventArgs)
+    Private Sub numimg_TextChanged(sender As Object, e As EventArgs) Handles numimg.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = System.Drawing.Color.Orange
 
@@ -228,7 +228,7 @@ Partial Public Class ExecuteSearch
             End If
         End If
     End Sub
-    Private Sub Vmaglx_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Vmaglx_TextChanged(sender As Object, e As EventArgs) Handles Vmaglx.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = System.Drawing.Color.Orange
 
@@ -247,7 +247,7 @@ Partial Public Class ExecuteSearch
             End If
         End If
     End Sub
-    Private Sub But_Execute_Click(sender As Object, e As EventArgs)
+    Private Sub But_Execute_Click(sender As Object, e As EventArgs) Handles But_Execute.Click
         Executeload()
     End Sub
     Private Sub Executeload()

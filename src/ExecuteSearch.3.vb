@@ -138,7 +138,7 @@ NEXTST001:
     ''' The first record in ngcic order (1 to kni) that passes any test wins, and later records are
     ''' never examined.
     ''' </summary>
-    Private Sub But_find_Click(sender As System.Object, e As System.EventArgs)
+    Private Sub But_find_Click(sender As System.Object, e As System.EventArgs) Handles But_find.Click
         If Len(Content.Text) > 0 Then
             StatusLbl1.Text = ""
             s_search = RTrim$(Content.Text)

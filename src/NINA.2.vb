@@ -9,7 +9,7 @@ Partial Public Class NINA
     ''' Checks the field on each edit. A valid entry leaves the status empty; an invalid one shows
     ''' an orange message and puts the cursor back in the field.
     ''' </summary>
-    Private Sub Solve3_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Solve3_TextChanged(sender As Object, e As EventArgs) Handles Solve3.TextChanged
         ' Cleared first so that an entry that passes every check leaves no old message behind.
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = Color.Orange
@@ -42,7 +42,7 @@ Partial Public Class NINA
     ''' <summary>
     ''' Same checks as Solve3_TextChanged, applied to Solve4.
     ''' </summary>
-    Private Sub Solve4_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Solve4_TextChanged(sender As Object, e As EventArgs) Handles Solve4.TextChanged
 
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = Color.Orange
@@ -67,7 +67,7 @@ Partial Public Class NINA
     ''' <summary>
     ''' Same sequence of checks as the Solve handlers, applied to Autofocus1.
     ''' </summary>
-    Private Sub Autofokus1_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Autofokus1_TextChanged(sender As Object, e As EventArgs) Handles Autofocus1.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = Color.Orange
 
@@ -89,7 +89,7 @@ Partial Public Class NINA
 
     End Sub
 
-    Private Sub Autofokus2_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Autofokus2_TextChanged(sender As Object, e As EventArgs) Handles Autofocus2.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = Color.Orange
 
@@ -110,7 +110,7 @@ Partial Public Class NINA
         End If
     End Sub
 
-    Private Sub Autofokus3_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Autofokus3_TextChanged(sender As Object, e As EventArgs) Handles Autofocus3.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = Color.Orange
 
@@ -132,7 +132,7 @@ Partial Public Class NINA
     End Sub
 
 
-    Private Sub Autofokus4_TextChanged(sender As Object, e As EventArgs)
+    Private Sub Autofokus4_TextChanged(sender As Object, e As EventArgs) Handles Autofocus4.TextChanged
         StatusLbl1.Text = ""
         StatusLbl1.ForeColor = Color.Orange
 

@@ -35,7 +35,7 @@ L2:
 
     End Sub
 
-    Private Sub Lbl_hint2_Clickx(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Lbl_hint2_Clickx(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Lbl_hint2.MouseClick
         ListBox4.Height = 407 : ListBox4.Width = 700
         ListBox4.Items.Clear()
         z50 = "  " : ListBox4.Items.Add(z50)
@@ -123,7 +123,7 @@ L2:
         If listboxy = True Then listboxy = False : ListBox4.Items.Clear() : ListBox4.Visible = False : colorwhite()
     End Sub
 
-    Private Sub Listbox4Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub Listbox4Click(ByVal sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ListBox4.MouseClick
         If listboxy = True Then listboxy = False : ListBox4.Items.Clear() : ListBox4.Visible = False : colorwhite()
     End Sub
     ''' <summary>
@@ -133,15 +133,15 @@ L2:
         Lbl_hint2.ForeColor = Color.GreenYellow
     End Sub
 
-    Private Sub ButClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ButClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButClose.Click
         Close()
     End Sub
 
-    Private Sub Lbl_camera_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub Lbl_camera_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Lbl_camera.Click
         CCDParameters.Show()
     End Sub
 
-    Private Sub But_Print_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub But_Print_Click(ByVal sender As Object, ByVal e As EventArgs) Handles But_Print.Click
         SerialB = DateTime.Now
         ' The time stamp goes down to seconds, so the screenshots in the archive folder get
         ' distinct names.
@@ -160,7 +160,7 @@ L2:
         StatusLbl1.Text = "N.I.N.A. Hardcopy saved to: " & ordnerarchiv & "NINA_" & Trim(vgldat2) & ".jpg"
     End Sub
 
-    Private Sub But_explanations_Click(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub But_explanations_Click(ByVal sender As Object, ByVal e As EventArgs) Handles But_explanations.Click
         Help.ShowHelp(Lbl_explanations, "https://www.observatory.example/neoplanner_nina.htm")
     End Sub
 

@@ -11,16 +11,33 @@ Friend Module Stationsordner
         Next
     End Function
 
+    ''' <summary>The station's settings file (settings.dat itself while no station is chosen).</summary>
+    Friend Function Stationsdatei() As String
+        Dim obs = Station()
+        Return If(obs = "   ", "C:\neosettings\settings.dat", "C:\neosettings\settings_" & RTrim(obs) & ".dat")
+    End Function
+
+    ''' <summary>Columns von to von+laenge-1 of the first line of the station file that starts with tag.</summary>
+    Friend Function Einstellung(tag As String, von As Integer, laenge As Integer) As String
+        Dim zeile = IO.File.ReadAllLines(Stationsdatei()).FirstOrDefault(Function(z) Mid(z, 1, Len(tag)) = tag)
+        Return Mid(zeile & "", von, laenge)
+    End Function
+
     ''' <summary>Drive, base folder and the folder of one tag, e.g. "&lt;downobs&gt;".</summary>
     Friend Function Ordner(tag As String) As String
-        Dim obs = Station()
-        Dim s_drive = "", s_basefolder = "", wert = ""
-        For Each set80 In IO.File.ReadAllLines(If(obs = "   ", "C:\neosettings\settings.dat", "C:\neosettings\settings_" & RTrim(obs) & ".dat"))
-            If Mid(set80, 1, 7) = "<drive>" Then s_drive = Mid(set80, 8, 10)
-            If Mid(set80, 1, 12) = "<basefolder>" Then s_basefolder = Mid(set80, 13, 20)
-            If Mid(set80, 1, Len(tag)) = tag Then wert = Mid(set80, Len(tag) + 1, 20)
-        Next
-        Return RTrim(s_drive) & RTrim(s_basefolder) & RTrim(wert)
+        Return RTrim(Einstellung("<drive>", 8, 10)) & RTrim(Einstellung("<basefolder>", 13, 20)) & RTrim(Einstellung(tag, Len(tag) + 1, 20))
+    End Function
+
+    ''' <summary>The digit of the active camera, column 20 of ". CCD parameters".</summary>
+    Friend Function Kamera() As String
+        Return Einstellung(". CCD par", 20, 1)
+    End Function
+
+    ''' <summary>A station's name from ObsCodes.txt in the asteroid folder (code in columns 1-3, name from 31).</summary>
+    Friend Function Stationsname(code As String) As String
+        Dim datei = Ordner("<downast>") & "ObsCodes.txt"
+        If Not IO.File.Exists(datei) Then Return ""
+        Return Mid(IO.File.ReadAllLines(datei).FirstOrDefault(Function(z) Mid(z, 1, 3) = code) & "", 31, 70)
     End Function
 
     ''' <summary>
