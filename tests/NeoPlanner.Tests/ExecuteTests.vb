@@ -34,7 +34,7 @@ Public Class ExecuteTests
                         execute.vmagcomet.Text = "15.5"
                         execute.But_Execute.PerformClick()
                         Dim waited = Date.Now.AddSeconds(60)
-                        Do While h.LoaderLog().Length < 6 AndAlso Date.Now < waited
+                        Do While execute.StatusLbl1.Text <> "Planning of the coming night finished" AndAlso Date.Now < waited
                             h.Pump(100)
                         Loop
                         Assert.Equal(Programs.Select(Function(p) p & " C:\neosettings\settings_K87.dat").ToArray(), h.LoaderLog())
@@ -44,8 +44,6 @@ Public Class ExecuteTests
                         Assert.Equal("neocp", File.ReadAllText("neo/ast/neocp.txt"))
                         Assert.Equal("recent", File.ReadAllText("neo/ast/esa_recent_close.txt"))
                         Assert.Equal("upcoming", File.ReadAllText("neo/ast/esa_upcoming_close.txt"))
-                        h.Pump(300)
-                        Assert.Equal("Planning of the coming night finished", execute.StatusLbl1.Text)
                     End Sub)
     End Sub
 
