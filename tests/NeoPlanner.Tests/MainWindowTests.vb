@@ -90,7 +90,7 @@ Public Class MainWindowTests
     End Sub
 
     <Fact>
-    Public Sub SaveWindowWritesTheScreenshotIntoTheArchive()
+    Public Sub SaveWindowWritesTheScreenshotAndTheCameraLabelOpensCCDParameters()
         Harness.Run(Sub(h)
                         h.Settings("K87", " ")
                         Dim main = h.Main()
@@ -100,6 +100,8 @@ Public Class MainWindowTests
                         h.Pump(500)
                         main.But_Print.PerformClick()
                         Assert.Single(Directory.GetFiles("neo/archiv", "NEOPlanner_*.jpg"))
+                        Harness.CallPrivate(main.Lbl_camera, "OnClick", EventArgs.Empty)
+                        Assert.True(Neo_Planner.My.MyProject.Forms.CCDParameters.Visible)
                     End Sub)
     End Sub
 

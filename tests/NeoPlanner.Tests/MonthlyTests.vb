@@ -97,6 +97,16 @@ Public Class MonthlyTests
     End Sub
 
     <Fact>
+    Public Sub HeightIsStored()
+        Harness.Run(Sub(h)
+                        Dim monthly = Open(h)
+                        h.Typed.Enqueue("880")
+                        monthly.But_WA.PerformClick()
+                        Assert.Contains(Harness.Line("<WAmonthl>", "0880"), h.ReadNeo("settings_K87.dat"))
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveListWritesTheCsvAndTheStationsMonth()
         Harness.Run(Sub(h)
                         Dim monthly = Open(h)

@@ -12,11 +12,10 @@ Public Class UpdatingTests
                         For Each name In Programs
                             h.Serve("https://www.updates-host.example/Neoplanner/" & name, name)
                         Next
-                        h.WriteNeo("versionnew.txt", "4.6.0")
+                        h.Serve("https://www.updates-host.example/Neoplanner/versionnew.txt", "4.6.0")
                         h.WriteNeo("versionact.txt", "4.5.0")
                         Dim main = h.Main()
-                        main.versionakt = "4.5.0"
-                        main.versionneu = "4.6.0"
+                        Harness.CallPrivate(main, "versioncheck")
                         Dim updating = Neo_Planner.My.MyProject.Forms.Updating
                         updating.Show()
                         Assert.Equal("New version available", updating.Lbl_better.Text)
