@@ -6,8 +6,9 @@ cd "$(dirname "$0")/.."
 dotnet build tests/NeoPlanner.Tests/NeoPlanner.Tests.vbproj -c Release -nologo -v q || exit 1
 packages=$(dotnet nuget locals global-packages -l | sed 's/^global-packages: //')
 out=tests/NeoPlanner.Tests/bin/Release/net48
-# A window manager, as on a desktop: it makes the window that is shown the active one.
-xvfb-run -a bash -c 'matchbox-window-manager -use_titlebar no & sleep 1; exec mono "$0" "$@"' \
+# A window manager, as on a desktop: it makes the window that is shown the active one. The desktop
+# shortcuts the tests make go to a home folder of their own.
+HOME=$(mktemp -d) xvfb-run -a bash -c 'matchbox-window-manager -use_titlebar no & sleep 1; exec mono "$0" "$@"' \
     "$packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe" \
     "$out/NeoPlanner.Tests.dll" -noshadow -xml "$out/results.xml" "$@"
 code=$?
