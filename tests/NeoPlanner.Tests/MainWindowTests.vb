@@ -115,8 +115,11 @@ Public Class MainWindowTests
                         Dim main = h.Main()
                         Harness.CallPrivate(main, "loadsettings")
                         Harness.ShowWithoutLoad(main)
-                        ' The server holds the station's screenshots under one folder of its host.
-                        Dim host = Directory.CreateDirectory(Path.Combine("sftp", CStr(main.raclette), "home/www/public_html/html")).FullName
+                        ' An upload makes the server's folder of the host; it holds the station's screenshots.
+                        File.WriteAllText("first.txt", "first")
+                        Harness.SetField(main, "ordnerupload", "first.txt")
+                        Harness.CallPrivate(main, "UploadInt")
+                        Dim host = Directory.CreateDirectory(Path.Combine(Directory.GetDirectories("sftp").Single(), "home/www/public_html/html")).FullName
                         File.WriteAllText(Path.Combine(host, "Screenshot_K87.jpg"), "remote")
                         Dim updating = Neo_Planner.My.MyProject.Forms.Updating
                         Harness.ShowWithoutLoad(updating)
