@@ -58,13 +58,7 @@ Partial Public Class Execute
     Private Sub bgw_DoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles bgw.DoWork
         For n = 0 To planung.Length - 1
             Try
-                Using p As New Process
-                    ' A full path without the shell and a quoted argument start the same program on
-                    ' Windows and let Mono find it too.
-                    p.StartInfo.FileName = IO.Path.GetFullPath("C:\neosettings\" & planung(n))
-                    p.StartInfo.Arguments = Chr(34) & ordnerset & Chr(34)
-                    p.StartInfo.UseShellExecute = False
-                    p.Start()
+                Using p = Programmstart(planung(n), ordnerset)
                     p.WaitForExit()
                 End Using
             Catch ex As Exception

@@ -199,13 +199,7 @@ Partial Public Class Loading
         If download("https://minorplanetcenter.net/iau/MPCORB/CometEls.txt", RTrim(ordner4) & "CometEls.txt", "CometEls.txt") Then
             Cursor = Cursors.WaitCursor
             Try
-                Dim p As New Process
-                ' A full path without the shell and a quoted argument start the same program on
-                ' Windows and let Mono find it too.
-                p.StartInfo.FileName = IO.Path.GetFullPath("C:\neosettings\update_CometasObs_vbparm.exe")
-                p.StartInfo.Arguments = Chr(34) & ordnerset & Chr(34)
-                p.StartInfo.UseShellExecute = False
-                p.Start()
+                Dim p = Programmstart("update_CometasObs_vbparm.exe", ordnerset)
                 p.WaitForExit()
                 p.Close()
                 StatusLbl1.Text = "Comets are selected"

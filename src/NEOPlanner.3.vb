@@ -256,13 +256,7 @@ Partial Public Class NEOPlanner
             ' Starts the updater from a fixed path and passes ordnerset as its argument. This
             ' happens only while the Updating form still exists, is visible and has loadupdater
             ' set.
-            Dim deinProzess As New Process()
-            ' A full path without the shell and a quoted argument start the same program with the
-            ' same argument on Windows, and let Mono find it and keep the backslashes.
-            deinProzess.StartInfo.FileName = IO.Path.GetFullPath("C:\neosettings\NeoPlannerUpdater.exe")
-            deinProzess.StartInfo.Arguments = Chr(34) & ordnerset & Chr(34)
-            deinProzess.StartInfo.UseShellExecute = False
-            deinProzess.Start()
+            Programmstart("NeoPlannerUpdater.exe", ordnerset)
 
         Else
             sdummy = ""

@@ -311,13 +311,7 @@ Partial Public Class Revise
         FileCopy(ordnerorch, ordner)                                                                'Schutz des precompute durch Kopie auf mpcneoorchestrate.txt
 
         Try                                                                                         'Starte OrchestratescriptLoad.exe (Kopie von Kopie Konsole.exe)
-            Dim p As New Process
-            ' A full path without the shell and a quoted argument start the same program with the
-            ' same argument on Windows, and let Mono find it and keep the backslashes.
-            p.StartInfo.FileName = IO.Path.GetFullPath("C:\neosettings\OrchestratescriptLoad.exe")
-            p.StartInfo.Arguments = Chr(34) & ordnerset & Chr(34)
-            p.StartInfo.UseShellExecute = False
-            p.Start()
+            Dim p = Programmstart("OrchestratescriptLoad.exe", ordnerset)
             ' The form waits here until the script exits.
             p.WaitForExit()
             p.Close()

@@ -95,5 +95,14 @@ Friend Module Stationsordner
         Return jahr & " " & Mid(vorl, 4, 1) & Mid(vorl, 7, 1) & If(zyklus > 0, CStr(zyklus), "")
     End Function
 
+    ''' <summary>
+    ''' Starts one of the programs the installer puts into C:\neosettings with one argument (the
+    ''' settings file). A full path without the shell and a quoted argument start the same program
+    ''' with the same argument on Windows, and let Mono find it and keep the backslashes.
+    ''' </summary>
+    Friend Function Programmstart(name As String, argument As String) As Process
+        Return Process.Start(New ProcessStartInfo(IO.Path.GetFullPath("C:\neosettings\" & name), Chr(34) & argument & Chr(34)) With {.UseShellExecute = False})
+    End Function
+
 End Module
 
