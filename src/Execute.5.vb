@@ -28,12 +28,13 @@ Partial Public Class Execute
             Tuple.Create("<withCEN>", 10, 1, WithCEN), Tuple.Create("<withCEN>", 12, 4, VmaxCEN), Tuple.Create("<withCEN>", 17, 4, VminCEN), Tuple.Create("<withCEN>", 25, 1, NumCEN),
             Tuple.Create("<withTNO>", 10, 1, WithTNO), Tuple.Create("<withTNO>", 12, 4, VmaxTNO), Tuple.Create("<withTNO>", 17, 4, VminTNO), Tuple.Create("<withTNO>", 25, 1, NumTNO),
             Tuple.Create("<withHYA>", 10, 1, WithHYA), Tuple.Create("<withHYA>", 12, 4, VmaxHYA), Tuple.Create("<withHYA>", 17, 4, VminHYA), Tuple.Create("<withHYA>", 25, 1, NumHYA)}
+        Dim zeilen = IO.File.ReadAllLines(Stationsdatei())
         For Each feld In felder
-            feld.Item4.Text = RTrim(Einstellung(feld.Item1, feld.Item2, feld.Item3))
+            feld.Item4.Text = RTrim(Einstellung(zeilen, feld.Item1, feld.Item2, feld.Item3))
         Next
-        s_center = Einstellung("<maxbel>", 96, 1)
+        s_center = Einstellung(zeilen, "<maxbel>", 96, 1)
         CheckBox_center.Checked = s_center = "Y"
-        Lbl_lastexecute.Text = Einstellung("<dailyplan>", 40, 20)
+        Lbl_lastexecute.Text = Einstellung(zeilen, "<dailyplan>", 40, 20)
         RefreshExecutex()
         StatusLblZeit.Text = Date.Now
         StatusActObs.Text = "Active observatory: " & s_obsactiv
@@ -45,8 +46,9 @@ Partial Public Class Execute
             Invoke(Sub() RefreshExecutex())
             Exit Sub
         End If
-        Lbl_camera.Text = RTrim(Einstellung("<camera" & Kamera() & ">", 10, 71))
-        Skybackground.Text = Einstellung("<skybackgroun" & Kamera() & ">", 16, 5)
+        Dim k = Kamera()
+        Lbl_camera.Text = RTrim(Einstellung("<camera" & k & ">", 10, 71))
+        Skybackground.Text = Einstellung("<skybackgroun" & k & ">", 16, 5)
         Cursor = Cursors.Default
         Refresh()
     End Sub

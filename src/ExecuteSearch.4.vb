@@ -165,10 +165,11 @@ Partial Public Class ExecuteSearch
             Invoke(Sub() RefreshExecutes())
             Exit Sub
         End If
-        Lbl_camera.Text = RTrim(Einstellung("<camera" & Kamera() & ">", 10, 71))
-        Widthx.Text = Einstellung("<maxbe" & Kamera() & ">", 17, 3)
-        Heightx.Text = Einstellung("<maxbe" & Kamera() & ">", 21, 3)
-        binning = Einstellung("<usere" & Kamera() & ">", 15, 1)
+        Dim k = Kamera()
+        Lbl_camera.Text = RTrim(Einstellung("<camera" & k & ">", 10, 71))
+        Widthx.Text = Einstellung("<maxbe" & k & ">", 17, 3)
+        Heightx.Text = Einstellung("<maxbe" & k & ">", 21, 3)
+        binning = Einstellung("<usere" & k & ">", 15, 1)
         Cursor = Cursors.Default
         Refresh()
     End Sub

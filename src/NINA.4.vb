@@ -31,8 +31,9 @@ Partial Public Class NINA
             Invoke(Sub() RefreshNINAx())
             Exit Sub
         End If
-        Lbl_camera.Text = RTrim(Einstellung("<camera" & Kamera() & ">", 10, 71))
-        Binning.Text = Einstellung("<usere" & Kamera() & ">", 15, 1)
+        Dim k = Kamera()
+        Lbl_camera.Text = RTrim(Einstellung("<camera" & k & ">", 10, 71))
+        Binning.Text = Einstellung("<usere" & k & ">", 15, 1)
         Cursor = Cursors.Default
         Refresh()
     End Sub

@@ -19,8 +19,12 @@ Friend Module Stationsordner
 
     ''' <summary>Columns von to von+laenge-1 of the first line of the station file that starts with tag.</summary>
     Friend Function Einstellung(tag As String, von As Integer, laenge As Integer) As String
-        Dim zeile = IO.File.ReadAllLines(Stationsdatei()).FirstOrDefault(Function(z) Mid(z, 1, Len(tag)) = tag)
-        Return Mid(zeile & "", von, laenge)
+        Return Einstellung(IO.File.ReadAllLines(Stationsdatei()), tag, von, laenge)
+    End Function
+
+    ''' <summary>The same from the station file's lines read once.</summary>
+    Friend Function Einstellung(zeilen As String(), tag As String, von As Integer, laenge As Integer) As String
+        Return Mid(zeilen.FirstOrDefault(Function(z) Mid(z, 1, Len(tag)) = tag) & "", von, laenge)
     End Function
 
     ''' <summary>Drive, base folder and the folder of one tag, e.g. "&lt;downobs&gt;".</summary>
