@@ -2,22 +2,11 @@ Partial Public Class CCDParameters
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Shows the name of the observatory of Lbl_obs in Lbl_observatory, from ObsCodes.txt in ordner3 (code in
-    ''' columns 1 to 3, name from column 31).
+    ''' Shows the name of the observatory of Lbl_obs in Lbl_observatory, from ObsCodes.txt in the
+    ''' asteroid folder (code in columns 1 to 3, name from column 31).
     ''' </summary>
     Private Sub ObservatoryCheck()
-        Lbl_observatory.Text = ""
-        ordner = RTrim(ordner3) & "ObsCodes.txt"
-        If Not IO.File.Exists(ordner) Then Exit Sub
-        Dim obstolese As New IO.StreamReader(New IO.FileStream(ordner, IO.FileMode.Open))
-        Do Until obstolese.Peek = -1
-            set160 = obstolese.ReadLine()
-            If Mid(set160, 1, 3) = Lbl_obs.Text Then
-                Lbl_observatory.Text = Mid(set160, 31, 70)
-                Exit Do
-            End If
-        Loop
-        obstolese.Close()
+        Lbl_observatory.Text = Stationsname(Lbl_obs.Text)
         If Lbl_observatory.Text = "" And Lbl_obs.Text = "XXX" Then Lbl_observatory.Text = "Default Observatory"
     End Sub
 

@@ -109,18 +109,7 @@ Partial Public Class Loading
     End Sub
 
     Private Sub ObservatoryCheck()
-        Lbl_observatory.Text = ""
-        ordner = RTrim(ordner3) & "ObsCodes.txt"
-        If Not IO.File.Exists(ordner) Then Exit Sub
-        Dim o_streamReader As New IO.StreamReader(New IO.FileStream(ordner, IO.FileMode.Open))
-        Do While o_streamReader.Peek <> -1
-            set160 = o_streamReader.ReadLine
-            If Mid(set160, 1, 3) = Lbl_obs.Text Then
-                Lbl_observatory.Text = Mid(set160, 31, 70)
-                Exit Do
-            End If
-        Loop
-        o_streamReader.Close()
+        Lbl_observatory.Text = Stationsname(Lbl_obs.Text)
         If Lbl_observatory.Text = "" And Lbl_obs.Text = "XXX" Then Lbl_observatory.Text = "Default Observatory"
     End Sub
 

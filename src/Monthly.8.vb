@@ -64,13 +64,7 @@ Partial Public Class Monthly
         ordnerarchiv = RTrim(ordner2) & RTrim(s_dailyplanarchiv)
         ordnerset = "C:\neosettings\"
 
-        Lbl_observatory.Text = ""
-        ordner = RTrim(ordner3) & "ObsCodes.txt"
-        If IO.File.Exists(ordner) Then
-            For Each set160 In IO.File.ReadAllLines(ordner)
-                If Mid(set160, 1, 3) = Lbl_obs.Text Then Lbl_observatory.Text = Mid(set160, 31, 70) : Exit For
-            Next
-        End If
+        Lbl_observatory.Text = Stationsname(Lbl_obs.Text)
 
         ordnerwiki = RTrim(ordner3) & "ObsCodesWiki.txt"
         z1 = 0
