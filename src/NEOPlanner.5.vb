@@ -44,7 +44,8 @@ Partial Public Class NEOPlanner
 
     'Wird vom Windows Form-Designer benötigt.
 
-    Private Sub JPLcheck()
+    Friend Sub JPLcheck()
+        If Not IO.File.Exists(RTrim(ordner3) + "iptimezone.txt") Or Not IO.File.Exists(RTrim(ordner3) + "ipastronomy.txt") Then Exit Sub
         neverdark = True
         sun_set = ""
         end_civil = ""

@@ -61,10 +61,12 @@ Partial Public Class NEOPlanner
     End Sub
 
     ''' <summary>
-    ''' Re-reads the active camera: its digit in column 20 of ". CCD parameters" and its name in
-    ''' columns 10 to 80 of the matching &lt;cameraN&gt; line, shown in Lbl_camera.
+    ''' Re-reads the active camera from the active station's settings file: its digit in column 20
+    ''' of ". CCD parameters" and its name in columns 10 to 80 of the matching &lt;cameraN&gt; line,
+    ''' shown in Lbl_camera.
     ''' </summary>
     Private Sub loadsettings3()
+        If RTrim(s_obsactiv) <> "" Then ordnerset = "C:\neosettings\settings_" & RTrim(s_obsactiv) & ".dat"
         If Not IO.File.Exists(ordnerset) Then Exit Sub
         s_camera = ""
         s_cam1 = "" : s_cam2 = "" : s_cam3 = "" : s_cam4 = "" : s_cam5 = ""
@@ -119,11 +121,11 @@ Partial Public Class NEOPlanner
     Private Sub versioncheck()
         versionakt = ""
         versionneu = ""
-        If IO.File.Exists("C:\neosettings\versionact.txt") Then versionakt = Trim(IO.File.ReadAllText("C:\neosettings\versionact.txt"))
+        If IO.File.Exists("C:\neosettings\versionact.txt") Then versionakt = IO.File.ReadAllText("C:\neosettings\versionact.txt").Trim()
         Try
             sUrl = "https://www.updates-host.example/Neoplanner/versionnew.txt"
             My.Computer.Network.DownloadFile(sUrl, "C:\neosettings\versionnew.txt", "", "", False, 50000, True)
-            versionneu = Trim(IO.File.ReadAllText("C:\neosettings\versionnew.txt"))
+            versionneu = IO.File.ReadAllText("C:\neosettings\versionnew.txt").Trim()
         Catch ex As Exception
             StatusLbl1.Text = "Version check failed: " & ex.Message
         End Try

@@ -22,6 +22,12 @@ Partial Public Class Revise
         workingarea()
         Templateladen()
         Liste_fuellen()
+        ' The light times of the latest planning, as the main window reads them.
+        NEOPlanner.JPLcheck()
+        sun_set = NEOPlanner.sun_set : end_civil = NEOPlanner.end_civil : end_nautical = NEOPlanner.end_nautical
+        end_astronomical = NEOPlanner.end_astronomical : mid_dark = NEOPlanner.mid_dark
+        begin_astronomical = NEOPlanner.begin_astronomical : begin_nautical = NEOPlanner.begin_nautical
+        begin_civil = NEOPlanner.begin_civil : sun_rise = NEOPlanner.sun_rise : moon_rise = NEOPlanner.moon_rise : moon_set = NEOPlanner.moon_set
         ListBox1.Items.Clear()
         For Each licht In {"Sun set " & sun_set, "End civil twilight " & end_civil, "End nautical twilight " & end_nautical,
                 "End astronomical twilight " & end_astronomical, "Middle of the dark night " & mid_dark,

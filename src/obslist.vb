@@ -49,6 +49,7 @@ Public Class obslist
 
 
     Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        z1 = 0
         Laden()
         ' Laden sets ordner3, the folder of ObsCodes.txt. On error it is not set, so loading stops
         ' and the list stays empty.
@@ -86,7 +87,6 @@ Public Class obslist
         datei1 = New FileStream(ordner, FileMode.Open)
         read2 = New StreamReader(datei1)
         'lesen
-        z1 = 0
 
         ' The <obslist> line fills slots 1-20 of olst and each continuation line the next 20, in
         ' file order. For example, the second continuation line fills 41-60.
@@ -175,6 +175,7 @@ Public Class obslist
 
         ' The list ends at the first slot of three spaces, so unused slots must be padded with
         ' blanks.
+        ListBoxObs.Items.Clear()
         For j = 1 To 480
             If olst(j) <> "   " Then
 
@@ -300,12 +301,12 @@ Public Class obslist
         End If
         Dim datei As FileStream
         Dim write As StreamWriter
-        ' FileMode.Create empties settings.dat, and it is rebuilt only from the lines read at
-        ' load. Changes made to the file in the meantime are lost.
-        datei = New FileStream("C:\neosettings\settings.dat", FileMode.Create)
-        write = New StreamWriter(datei)
         'schreiben
         If z1 > 0 Then
+            ' FileMode.Create empties settings.dat, and it is rebuilt only from the lines read at
+            ' load. Changes made to the file in the meantime are lost.
+            datei = New FileStream("C:\neosettings\settings.dat", FileMode.Create)
+            write = New StreamWriter(datei)
             For i = 1 To z1
                 set80 = tset(i)
                 If Mid(set80, 1, 9) = "<obslist>" Then

@@ -53,7 +53,9 @@ Public Class MainWindowTests
                         h.ObsCodes("K87 Danish Observatory", "Z99 Clixby")
                         Dim main = h.Main()
                         Harness.CallPrivate(main, "loadsettings")
+                        ' The start's own dialog chose a station; the menu opens the same window again.
                         Dim list = Neo_Planner.My.MyProject.Forms.obslist
+                        list.ShowDialog()
                         list.Show()
                         Assert.Equal(2, list.ListBoxObs.Items.Count)
                         list.ListBoxObs.SelectedIndex = 1
@@ -62,6 +64,35 @@ Public Class MainWindowTests
                         Assert.Equal("Z99", Mid(h.ReadNeo("settings.dat")(0), 78, 3))
                         Assert.Contains("Do you want to close all open NEO Planner windows of K87? " & vbCrLf & "If not, you have to manually close the open windows yourself" & vbCrLf & "in order to work with the selected observatory.", h.Said)
                         Assert.Equal("Gamma", main.Lbl_camera.Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ConfirmingAStationWithoutSettingsLeavesSettingsDatAsItWas()
+        Harness.Run(Sub(h)
+                        h.Settings("K87", " ")
+                        h.WriteNeo("settings.dat", Harness.Line("<obslist>", "K87Q11".PadRight(60) & "        Q11"))
+                        Dim before = h.ReadNeo("settings.dat")
+                        h.Main()
+                        Dim list = Neo_Planner.My.MyProject.Forms.obslist
+                        list.Show()
+                        Assert.Contains("No seetings for observatory Q11 found, abort!", h.Said)
+                        list.But_confirm.PerformClick()
+                        Assert.Equal(before, h.ReadNeo("settings.dat"))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CameraChosenAfterAMenuIsShownInTheLabel()
+        Harness.Run(Sub(h)
+                        h.Settings("K87", " ", Camera)
+                        h.ObsCodes("K87 Danish Observatory")
+                        Dim main = h.Main()
+                        Harness.CallPrivate(main, "loadsettings")
+                        Harness.ShowWithoutLoad(main)
+                        main.CCDParametersToolStripMenuItem.PerformClick()
+                        Neo_Planner.My.MyProject.Forms.CCDParameters.ListBox1.SelectedIndex = 0
+                        Assert.Equal("Alpha", main.Lbl_camera.Text)
                     End Sub)
     End Sub
 

@@ -25,7 +25,7 @@ Public Class ReviseTests
         h.ObsCodes("K87 Danish Observatory")
         File.WriteAllLines("neo/plan/orchtemplate.txt", Plan())
         h.Loader("OrchestratescriptLoad.exe")
-        h.Main()
+        Harness.CallPrivate(h.Main(), "loadsettings")
         Dim revise = Neo_Planner.My.MyProject.Forms.Revise
         revise.Show()
         Return revise
@@ -52,6 +52,29 @@ Public Class ReviseTests
                         Assert.Equal("PARK", rows(3).SubItems(18).Text)
                         Assert.Equal("2024.05.01 21:30:00 ", revise.Startzeit.Text)
                         Assert.Equal("Danish Observatory", revise.Lbl_observatory.Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub LightListShowsTheTimesOfTheLatestPlanning()
+        Harness.Run(Sub(h)
+                        File.WriteAllText("neo/ast/iptimezone.txt", "{""date_time_ymd"":""2024-05-01T21:30:15+0200""}")
+                        File.WriteAllText("neo/ast/ipastronomy.txt", "{""sunset"":""20:41"",""sunrise"":""05:58"",""solar_noon"":""13:20"",""moonrise"":""02:10"",""moonset"":""11:30""}")
+                        Dim times = {"sun_set", "18:41", "end_civil", "19:20", "end_nautical", "20:10", "end_astronomical", "21:15", "mid_dark", "23:10",
+                                     "begin_astronomical", "01:05", "begin_nautical", "02:10", "begin_civil", "03:00", "sun_rise", "03:58", "moon_rise", "00:10", "moon_set", "09:30"}
+                        Dim answer = "{""observer"":{"
+                        For k = 0 To times.Length - 1 Step 2
+                            answer &= """" & times(k) & """:""2024-05-0" & If(times(k + 1) < "12", "2 ", "1 ") & times(k + 1) & ""","
+                        Next
+                        h.Serve("https://ssd-api.jpl.nasa.gov/sbwobs.api?mpc-code=K87&obs-time=" & Format(Date.UtcNow.AddDays(1), "yyyy-MM-dd") &
+                                "&vmag-min=10.0&vmag-max=16.0&elev-min=20&sb-group=neo&sb-kind=a&maxoutput=10&output-sort=name&optical=true",
+                                answer & """dark_time"":""03:50""},""shown_objects"":""10""}")
+                        Dim revise = Open(h)
+                        Assert.Equal({"Sun set 2024-05-01 20:41", "End civil twilight 2024-05-01 21:20", "End nautical twilight 2024-05-01 22:10",
+                                      "End astronomical twilight 2024-05-01 23:15", "Middle of the dark night 2024-05-02 01:10",
+                                      "Begin astronomical twilight 2024-05-02 03:05", "Begin nautical twilight 2024-05-02 04:10",
+                                      "Begin civil twilight 2024-05-02 05:00", "Sun rise 2024-05-02 05:58", "Moon rise 2024-05-02 02:10",
+                                      "Moon set 2024-05-02 11:30"}, revise.ListBox1.Items.Cast(Of String)().ToArray())
                     End Sub)
     End Sub
 

@@ -37,9 +37,9 @@ Public Class UpdatingTests
         Harness.Run(Sub(h)
                         h.Settings("K87", " ")
                         h.ObsCodes("K87 Danish Observatory")
-                        Dim main = h.Main()
-                        main.versionakt = "4.5.0"
-                        main.versionneu = "4.5.0"
+                        h.Serve("https://www.updates-host.example/Neoplanner/versionnew.txt", "4.5.0" & vbCrLf)
+                        h.WriteNeo("versionact.txt", "4.5.0")
+                        Harness.CallPrivate(h.Main(), "versioncheck")
                         Dim updating = Neo_Planner.My.MyProject.Forms.Updating
                         updating.Show()
                         Assert.Equal("Version is up-to-date", updating.Lbl_better.Text)
