@@ -164,6 +164,7 @@ Partial Public Class CCDParameters
             If s_camera = "4" Then Lbl_cam.Text = s_cam4
             If s_camera = "5" Then Lbl_cam.Text = s_cam5
             ListBox1.Select()
+            settingslesen()
             writesettings()
             Kameraauswahl()
             Exit For
@@ -186,7 +187,6 @@ Partial Public Class CCDParameters
 
         'add settings to TSET array
         i1 = 0
-        Lbl_obs.Text = "   "
         Do While mystream.Peek <> -1
             set80 = mystream.ReadLine
             i1 = i1 + 1

@@ -264,6 +264,7 @@ Partial Public Class CCDParameters
 
         ' This point is reached only when every field has passed. Any failure above exits early
         ' with an orange message and focus on the first faulty field, so nothing is saved.
+        settingslesen()
         Call writesettings()
         If ladenerlaubt = "+" Then
         End If
@@ -276,10 +277,12 @@ Partial Public Class CCDParameters
 
 
     ''' <summary>
-    ''' Rewrites the settings file from the lines held in tset, changing only the camera character
-    ''' on the CCD parameters line.
+    ''' Rewrites the settings file as it stands, changing the camera character on the CCD
+    ''' parameters line and the active camera's name.
     ''' </summary>
     Private Sub writecamera()
+        settingslesen()
+        z1 = i1
         ' With no lines loaded, the file is left untouched instead of being emptied.
         If z1 > 0 Then
             ' FileMode.Create replaces any existing file at ordnerset, so every line to keep must
@@ -299,6 +302,7 @@ Partial Public Class CCDParameters
                     ' written.
                     tset(i) = set80
                 End If
+                If Mid(set80, 1, 9) = "<camera" & s_camera & ">" Then set80 = spalte(set80, 10, Lbl_cam.Text, 71)
                 writer.WriteLine(set80)
             Next
             ' Closing the writer also closes the FileStream beneath it and flushes the buffered

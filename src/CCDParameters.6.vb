@@ -8,6 +8,7 @@ Partial Public Class CCDParameters
     Private Sub ObservatoryCheck()
         Lbl_observatory.Text = Stationsname(Lbl_obs.Text)
         If Lbl_observatory.Text = "" And Lbl_obs.Text = "XXX" Then Lbl_observatory.Text = "Default Observatory"
+        If Lbl_observatory.Text = "" Then StatusLbl1.Text = "not listed Observatory; retry your entry, please"
     End Sub
 
     ''' <summary>
@@ -53,6 +54,20 @@ Partial Public Class CCDParameters
             f_streamWriter.WriteLine(set80)
         Next
         f_streamWriter.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Reads the settings file again into tset (1 to i1) just before a write, so that the lines
+    ''' other windows saved meanwhile stay.
+    ''' </summary>
+    Private Sub settingslesen()
+        Dim b_streamReader As New IO.StreamReader(New IO.FileStream(ordnerset, IO.FileMode.Open))
+        i1 = 0
+        Do While b_streamReader.Peek <> -1
+            i1 = i1 + 1
+            tset(i1) = b_streamReader.ReadLine
+        Loop
+        b_streamReader.Close()
     End Sub
 
     ''' <summary>The line padded to 80, with the value padded to its width from column von.</summary>

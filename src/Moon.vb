@@ -152,9 +152,7 @@ L4:
             moon100.Focus()
             Exit Sub
         End If
-        ' This is a string comparison, so it matches the numeric range only for three-digit
-        ' entries. "090" passes, but "90" fails because "9" sorts after "1" in "180".
-        If Mid(moon100.Text, 1, 3) < "000" Or Mid(moon100.Text, 1, 3) > "180" Then
+        If Val(moon100.Text) < 0 Or Val(moon100.Text) > 180 Then
             StatusLbl1.Text = "Moon 100 %: Values between 000 and 180 allowed; change your entry, please"
             moon100.Focus()
             Exit Sub
@@ -177,7 +175,7 @@ L4:
             moon089.Focus()
             Exit Sub
         End If
-        If Mid(moon089.Text, 1, 3) < "000" Or Mid(moon089.Text, 1, 3) > "180" Then
+        If Val(moon089.Text) < 0 Or Val(moon089.Text) > 180 Then
             StatusLbl1.Text = "Moon 90 - 99 %: Values between 000 and 180 allowed; change your entry, please"
             moon089.Focus()
             Exit Sub
@@ -200,7 +198,7 @@ L4:
             moon079.Focus()
             Exit Sub
         End If
-        If Mid(moon079.Text, 1, 3) < "000" Or Mid(moon079.Text, 1, 3) > "180" Then
+        If Val(moon079.Text) < 0 Or Val(moon079.Text) > 180 Then
             StatusLbl1.Text = "Moon 80 - 89 %: Values between 000 and 180 allowed; change your entry, please"
             moon079.Focus()
             Exit Sub
@@ -223,7 +221,7 @@ L4:
             moon069.Focus()
             Exit Sub
         End If
-        If Mid(moon069.Text, 1, 3) < "000" Or Mid(moon069.Text, 1, 3) > "180" Then
+        If Val(moon069.Text) < 0 Or Val(moon069.Text) > 180 Then
             StatusLbl1.Text = "Moon 70 - 79 %: Values between 000 and 180 allowed; change your entry, please"
             moon069.Focus()
             Exit Sub
@@ -246,7 +244,7 @@ L4:
             moon059.Focus()
             Exit Sub
         End If
-        If Mid(moon059.Text, 1, 3) < "000" Or Mid(moon059.Text, 1, 3) > "180" Then
+        If Val(moon059.Text) < 0 Or Val(moon059.Text) > 180 Then
             StatusLbl1.Text = "Moon 60 - 69 %: Values between 000 and 180 allowed; change your entry, please"
             moon059.Focus()
             Exit Sub
@@ -269,7 +267,7 @@ L4:
             moon049.Focus()
             Exit Sub
         End If
-        If Mid(moon049.Text, 1, 3) < "000" Or Mid(moon049.Text, 1, 3) > "180" Then
+        If Val(moon049.Text) < 0 Or Val(moon049.Text) > 180 Then
             StatusLbl1.Text = "Moon 50 - 59 %: Values between 000 and 180 allowed; change your entry, please"
             moon049.Focus()
             Exit Sub
@@ -292,7 +290,7 @@ L4:
             moon039.Focus()
             Exit Sub
         End If
-        If Mid(moon039.Text, 1, 3) < "000" Or Mid(moon039.Text, 1, 3) > "180" Then
+        If Val(moon039.Text) < 0 Or Val(moon039.Text) > 180 Then
             StatusLbl1.Text = "Moon 40 - 49 %: Values between 000 and 180 allowed; change your entry, please"
             moon039.Focus()
             Exit Sub
@@ -315,7 +313,7 @@ L4:
             moon029.Focus()
             Exit Sub
         End If
-        If Mid(moon029.Text, 1, 3) < "000" Or Mid(moon029.Text, 1, 3) > "180" Then
+        If Val(moon029.Text) < 0 Or Val(moon029.Text) > 180 Then
             StatusLbl1.Text = "Moon 30 - 39 %: Values between 000 and 180 allowed; change your entry, please"
             moon029.Focus()
             Exit Sub
@@ -338,7 +336,7 @@ L4:
             moon019.Focus()
             Exit Sub
         End If
-        If Mid(moon019.Text, 1, 3) < "000" Or Mid(moon019.Text, 1, 3) > "180" Then
+        If Val(moon019.Text) < 0 Or Val(moon019.Text) > 180 Then
             StatusLbl1.Text = "Moon 20 - 29 %: Values between 000 and 180 allowed; change your entry, please"
             moon019.Focus()
             Exit Sub
@@ -361,7 +359,7 @@ L4:
             moon009.Focus()
             Exit Sub
         End If
-        If Mid(moon009.Text, 1, 3) < "000" Or Mid(moon009.Text, 1, 3) > "180" Then
+        If Val(moon009.Text) < 0 Or Val(moon009.Text) > 180 Then
             StatusLbl1.Text = "Moon 10 - 19 %: Values between 000 and 180 allowed; change your entry, please"
             moon009.Focus()
             Exit Sub
@@ -391,7 +389,7 @@ L4:
             moon100.Focus()
             Exit Sub
         End If
-        If Mid(moon100.Text, 1, 3) < "000" Or Mid(moon100.Text, 1, 3) > "180" Then
+        If Val(moon100.Text) < 0 Or Val(moon100.Text) > 180 Then
             StatusLbl1.Text = "Moon 100 %: Values between 000 and 180 allowed; change your entry, please"
             moon100.Focus()
             Exit Sub
@@ -408,7 +406,7 @@ L4:
             moon089.Focus()
             Exit Sub
         End If
-        If Mid(moon089.Text, 1, 3) < "000" Or Mid(moon089.Text, 1, 3) > "180" Then
+        If Val(moon089.Text) < 0 Or Val(moon089.Text) > 180 Then
             StatusLbl1.Text = "Moon 90 - 99 %: Values between 000 and 180 allowed; change your entry, please"
             moon089.Focus()
             Exit Sub
@@ -425,7 +423,7 @@ L4:
             moon079.Focus()
             Exit Sub
         End If
-        If Mid(moon079.Text, 1, 3) < "000" Or Mid(moon079.Text, 1, 3) > "180" Then
+        If Val(moon079.Text) < 0 Or Val(moon079.Text) > 180 Then
             StatusLbl1.Text = "Moon 80 - 89 %: Values between 000 and 180 allowed; change your entry, please"
             moon079.Focus()
             Exit Sub
@@ -442,7 +440,7 @@ L4:
             moon069.Focus()
             Exit Sub
         End If
-        If Mid(moon069.Text, 1, 3) < "000" Or Mid(moon069.Text, 1, 3) > "180" Then
+        If Val(moon069.Text) < 0 Or Val(moon069.Text) > 180 Then
             StatusLbl1.Text = "Moon 70 - 79 %: Values between 000 and 180 allowed; change your entry, please"
             moon069.Focus()
             Exit Sub
@@ -459,7 +457,7 @@ L4:
             moon059.Focus()
             Exit Sub
         End If
-        If Mid(moon059.Text, 1, 3) < "000" Or Mid(moon059.Text, 1, 3) > "180" Then
+        If Val(moon059.Text) < 0 Or Val(moon059.Text) > 180 Then
             StatusLbl1.Text = "Moon 60 - 69 %: Values between 000 and 180 allowed; change your entry, please"
             moon059.Focus()
             Exit Sub
@@ -476,7 +474,7 @@ L4:
             moon049.Focus()
             Exit Sub
         End If
-        If Mid(moon049.Text, 1, 3) < "000" Or Mid(moon049.Text, 1, 3) > "180" Then
+        If Val(moon049.Text) < 0 Or Val(moon049.Text) > 180 Then
             StatusLbl1.Text = "Moon 50 - 59 %: Values between 000 and 180 allowed; change your entry, please"
             moon049.Focus()
             Exit Sub
@@ -493,7 +491,7 @@ L4:
             moon039.Focus()
             Exit Sub
         End If
-        If Mid(moon039.Text, 1, 3) < "000" Or Mid(moon039.Text, 1, 3) > "180" Then
+        If Val(moon039.Text) < 0 Or Val(moon039.Text) > 180 Then
             StatusLbl1.Text = "Moon 40 - 49 %: Values between 000 and 180 allowed; change your entry, please"
             moon039.Focus()
             Exit Sub
@@ -510,7 +508,7 @@ L4:
             moon029.Focus()
             Exit Sub
         End If
-        If Mid(moon029.Text, 1, 3) < "000" Or Mid(moon029.Text, 1, 3) > "180" Then
+        If Val(moon029.Text) < 0 Or Val(moon029.Text) > 180 Then
             StatusLbl1.Text = "Moon 30 - 39 %: Values between 000 and 180 allowed; change your entry, please"
             moon029.Focus()
             Exit Sub
@@ -527,7 +525,7 @@ L4:
             moon019.Focus()
             Exit Sub
         End If
-        If Mid(moon019.Text, 1, 3) < "000" Or Mid(moon019.Text, 1, 3) > "180" Then
+        If Val(moon019.Text) < 0 Or Val(moon019.Text) > 180 Then
             StatusLbl1.Text = "Moon 20 - 29 %: Values between 000 and 180 allowed; change your entry, please"
             moon019.Focus()
             Exit Sub
@@ -544,7 +542,7 @@ L4:
             moon009.Focus()
             Exit Sub
         End If
-        If Mid(moon009.Text, 1, 3) < "000" Or Mid(moon009.Text, 1, 3) > "180" Then
+        If Val(moon009.Text) < 0 Or Val(moon009.Text) > 180 Then
             StatusLbl1.Text = "Moon 10 - 19 %: Values between 000 and 180 allowed; change your entry, please"
             moon009.Focus()
             Exit Sub
@@ -580,19 +578,18 @@ L4:
                 ' Writing "done" in columns 77 to 80 marks this section as saved. Moon_Load checks
                 ' the same marker on the ". folder" line.
                 If Mid(set80, 1, 9) = ". minimal" Then Mid(set80, 77, 4) = "done"
-                ' The Mid statement overwrites in place and never changes the line length. A value
-                ' shorter than three characters replaces only that many characters of the old
-                ' value, so entries are expected to be zero-padded to three digits.
-                If Mid(set80, 1, 9) = "<moon100>" Then Mid(set80, 10, 3) = moon100.Text
-                If Mid(set80, 1, 9) = "<moon089>" Then Mid(set80, 10, 3) = moon089.Text
-                If Mid(set80, 1, 9) = "<moon079>" Then Mid(set80, 10, 3) = moon079.Text
-                If Mid(set80, 1, 9) = "<moon069>" Then Mid(set80, 10, 3) = moon069.Text
-                If Mid(set80, 1, 9) = "<moon059>" Then Mid(set80, 10, 3) = moon059.Text
-                If Mid(set80, 1, 9) = "<moon049>" Then Mid(set80, 10, 3) = moon049.Text
-                If Mid(set80, 1, 9) = "<moon039>" Then Mid(set80, 10, 3) = moon039.Text
-                If Mid(set80, 1, 9) = "<moon029>" Then Mid(set80, 10, 3) = moon029.Text
-                If Mid(set80, 1, 9) = "<moon019>" Then Mid(set80, 10, 3) = moon019.Text
-                If Mid(set80, 1, 9) = "<moon009>" Then Mid(set80, 10, 3) = moon009.Text
+                ' The Mid statement overwrites in place and never changes the line length; each
+                ' value is written as three digits, "15" as 015.
+                If Mid(set80, 1, 9) = "<moon100>" Then Mid(set80, 10, 3) = Format(Val(moon100.Text), "000")
+                If Mid(set80, 1, 9) = "<moon089>" Then Mid(set80, 10, 3) = Format(Val(moon089.Text), "000")
+                If Mid(set80, 1, 9) = "<moon079>" Then Mid(set80, 10, 3) = Format(Val(moon079.Text), "000")
+                If Mid(set80, 1, 9) = "<moon069>" Then Mid(set80, 10, 3) = Format(Val(moon069.Text), "000")
+                If Mid(set80, 1, 9) = "<moon059>" Then Mid(set80, 10, 3) = Format(Val(moon059.Text), "000")
+                If Mid(set80, 1, 9) = "<moon049>" Then Mid(set80, 10, 3) = Format(Val(moon049.Text), "000")
+                If Mid(set80, 1, 9) = "<moon039>" Then Mid(set80, 10, 3) = Format(Val(moon039.Text), "000")
+                If Mid(set80, 1, 9) = "<moon029>" Then Mid(set80, 10, 3) = Format(Val(moon029.Text), "000")
+                If Mid(set80, 1, 9) = "<moon019>" Then Mid(set80, 10, 3) = Format(Val(moon019.Text), "000")
+                If Mid(set80, 1, 9) = "<moon009>" Then Mid(set80, 10, 3) = Format(Val(moon009.Text), "000")
                 f_streamWriter.WriteLine(set80)
             Next
             f_streamWriter.Close()

@@ -62,6 +62,44 @@ Public Class CCDParametersTests
     End Sub
 
     <Fact>
+    Public Sub SaveAndRenameKeepWhatAnotherWindowSavedMeanwhile()
+        Harness.Run(Sub(h)
+                        Dim ccd = Open(h, PerCamera().Concat({Harness.Line("<nina>", "12304")}).ToArray())
+                        Dim lines = h.ReadNeo("settings_K87.dat")
+                        lines(Array.IndexOf(lines, Harness.Line("<nina>", "12304"))) = Harness.Line("<nina>", "52304")
+                        File.WriteAllLines("C:\neosettings\settings_K87.dat", lines)
+                        ccd.Bot_schreiben_CCDParameters.PerformClick()
+                        Assert.Contains(Harness.Line("<nina>", "52304"), h.ReadNeo("settings_K87.dat"))
+                        File.WriteAllLines("C:\neosettings\settings_K87.dat", h.ReadNeo("settings_K87.dat").Concat({Harness.Line("<moon100>", "090")}))
+                        h.Typed.Enqueue("Gamma")
+                        Harness.CallPrivate(ccd, "ListBox1_MouseDoubleClick", ccd.ListBox1, New MouseEventArgs(MouseButtons.Left, 2, 5, 20, 0))
+                        Assert.Contains(Harness.Line("<moon100>", "090"), h.ReadNeo("settings_K87.dat"))
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ANameGivenAtCameraChoiceIsStoredAndTheStationStays()
+        Harness.Run(Sub(h)
+                        Dim ccd = Open(h, Harness.Line(". CCD parameters"), Harness.Line("<resccd>", "1.234"))
+                        h.Typed.Enqueue("Atik 383L+")
+                        ccd.ListBox1.SelectedIndex = 1
+                        Assert.Contains(Harness.Line("<camera2>", "Atik 383L+"), h.ReadNeo("settings_K87.dat"))
+                        Assert.Equal("K87", ccd.Lbl_obs.Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AStationThatObsCodesDoesNotListIsReported()
+        Harness.Run(Sub(h)
+                        h.Settings("Q11", " ")
+                        h.ObsCodes("K87 Danish Observatory")
+                        Dim ccd = Neo_Planner.My.MyProject.Forms.CCDParameters
+                        ccd.Show()
+                        Assert.Equal("not listed Observatory; retry your entry, please", ccd.StatusLbl1.Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesEveryFieldToItsColumnsAndTheGroupsBox()
         Harness.Run(Sub(h)
                         Dim ccd = Open(h, PerCamera())

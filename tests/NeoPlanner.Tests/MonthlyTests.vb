@@ -162,9 +162,10 @@ Public Class MoonTests
         Harness.Run(Sub(h)
                         Dim moon = Open(h)
                         Assert.True(moon.Visible)
-                        Dim values = {"180", "150", "120", "100", "090", "070", "050", "030", "020", "010"}
+                        Dim typed = {"180", "150", "120", "100", "90", "070", "050", "030", "15", "010"}
+                        Dim values = {"180", "150", "120", "100", "090", "070", "050", "030", "015", "010"}
                         For n = 0 To 9
-                            moon.Controls.Find("moon" & Bands(n), True).Single().Text = values(n)
+                            moon.Controls.Find("moon" & Bands(n), True).Single().Text = typed(n)
                         Next
                         moon.Bot_schreiben_moon.PerformClick()
                         Assert.Equal("Saving successful.", moon.StatusLbl1.Text)
