@@ -28,7 +28,7 @@ Public Class MPCAT_Details
         Dim zeile = ListView.SelectedItems(0)
         objektname = zeile.SubItems(1).Text
         designation = zeile.SubItems(2).Text
-        Dim periodisch = objektname Like "#*[PDCXI]"
+        Dim periodisch = objektname Like "#*[PDCXI]" AndAlso InStr(objektname, " ") = 0
         Dim komet = objektname Like "?/*" OrElse periodisch
         Dim nummeriert = IsNumeric(objektname) OrElse periodisch
         mpecfile = If(nummeriert, "num", "unn") & If(komet, "Com", "Ast")

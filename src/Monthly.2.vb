@@ -351,6 +351,8 @@ Partial Public Class Monthly
 
         ' Empty means all observatories, so the first fill is unfiltered.
         ObsCodeSelect.Text = ""
+        ' "only totals" starts as its box shows, unticked.
+        check_totals = CheckBox1.Checked
         Laden()
 
         neomembers = NEOPlanner.neomembers

@@ -5,7 +5,7 @@ Partial Public Class Monthly
     ''' Takes its input from the shared nummer and writes the three-character result back into it,
     ''' so the caller must set nummer before the call and read it afterwards.
     ''' </summary>
-    Private Sub Konvnummer()
+    Private Shared Sub Konvnummer()
         ' This is a string comparison, not a numeric one: "00", "99" and codes starting with a
         ' letter fall to the Else branch.
         If nummer > "00" And nummer < "99" Then

@@ -9,7 +9,7 @@ Partial Public Class Monthly
     ''' sizes obj to at least six characters beforehand, because the Mid statement cannot lengthen
     ''' obj.
     ''' </summary>
-    Private Sub Konvertieren2()
+    Private Shared Sub Konvertieren2()
 
         ' Longer zero runs are tested first, so that "00012" strips all three zeros instead of
         ' only one. The result is left-aligned and padded with spaces to six columns, giving "12
@@ -176,10 +176,32 @@ Partial Public Class Monthly
     End Sub
 
     ''' <summary>
+    ''' The MPC's packed designation (columns 1-12 of an observation) as it is written out: a
+    ''' number through Konvertieren2 ("01566" 1566, "0029P" 29P, "~0AbC" 660746), a provisional
+    ''' designation with its century and cycle through Konvnummer ("K24J01A" 2024 JA1, "CK24A010"
+    ''' C/2024 A1).
+    ''' </summary>
+    Friend Shared Function Objektname(packed As String) As String
+        If Trim(Mid(packed, 6, 7)) = "" Then
+            numneo = Mid(packed, 1, 5)
+            obj = numneo & "   "
+            Konvertieren2()
+            Return Trim(obj)
+        End If
+        nummer = Mid(packed, 6, 2)
+        Konvnummer()
+        Dim jahr = nummer & Mid(packed, 8, 1)
+        nummer = Mid(packed, 10, 2)
+        Konvnummer()
+        If Mid(packed, 5, 1) <> " " Then Return Mid(packed, 5, 1) & "/" & jahr & " " & Mid(packed, 9, 1) & RTrim(nummer)
+        Return jahr & " " & Mid(packed, 9, 1) & Mid(packed, 12, 1) & RTrim(nummer)
+    End Function
+
+    ''' <summary>
     ''' Sets tilden from the upper-case letter in tilde. The caller checks the range first, because
     ''' any other character leaves tilden as it was.
     ''' </summary>
-    Private Sub tildekonvA()
+    Private Shared Sub tildekonvA()
 
         If tilde = "A" Then tilden = 10
         If tilde = "B" Then tilden = 11
@@ -214,7 +236,7 @@ Partial Public Class Monthly
     ''' Sets tilden from the lower-case letter in tilde, continuing the upper-case values. Any other
     ''' character leaves tilden unchanged.
     ''' </summary>
-    Private Sub tildekonvaz()
+    Private Shared Sub tildekonvaz()
 
         If tilde = "a" Then tilden = 36
         If tilde = "b" Then tilden = 37

@@ -842,6 +842,7 @@ TageE:
         objektname = Observations.objektname
         designation = Observations.designation
         mpecfile = Observations.mpecfile
+        Observations.ursprungobs = "   "
         checkMPEC = Observations.checkMPEC
 
         ' Setze CheckBox_MPEC entsprechend dem Wert von checkMPEC

@@ -70,7 +70,7 @@ Friend Module Stationsordner
                     Continue For
                 End If
                 Dim zeile As New ListViewItem(CStr(zeilen.Count + 1)) With {.Tag = datei}
-                zeile.SubItems.Add(entpacken(Mid(z120, 1, 12)))
+                zeile.SubItems.Add(Monthly.Objektname(Mid(z120, 1, 12)))
                 zeile.SubItems.Add(packed)
                 zeile.SubItems.Add(tag)
                 zeile.SubItems.Add(betreff)
@@ -80,24 +80,6 @@ Friend Module Stationsordner
             Next
         Next
     End Sub
-
-    ''' <summary>
-    ''' The MPC's packed designation (columns 1-12 of an observation) as it is written out: a
-    ''' numbered object by its number, "K24J01A" as "2024 JA1", "CK24A010" as "C/2024 A1".
-    ''' </summary>
-    Friend Function entpacken(packed As String) As String
-        Dim ziffer = Function(c As Char) If(Char.IsDigit(c), Val(c), If(Char.IsUpper(c), Asc(c) - 55, Asc(c) - 61))
-        Dim vorl = Mid(packed, 6, 7)
-        If Trim(vorl) = "" Then
-            Dim nummer = Mid(packed, 1, 5)
-            If Mid(nummer, 5, 1) Like "[PDCXI]" Then Return CInt(Mid(nummer, 1, 4)) & Mid(nummer, 5, 1)
-            Return CStr(ziffer(nummer(0)) * 10000 + Val(Mid(nummer, 2, 4)))
-        End If
-        Dim jahr = CStr(ziffer(vorl(0))) & Mid(vorl, 2, 2)
-        Dim zyklus = ziffer(vorl(4)) * 10 + Val(Mid(vorl, 6, 1))
-        If Mid(packed, 5, 1) <> " " Then Return Mid(packed, 5, 1) & "/" & jahr & " " & Mid(vorl, 4, 1) & zyklus
-        Return jahr & " " & Mid(vorl, 4, 1) & Mid(vorl, 7, 1) & If(zyklus > 0, CStr(zyklus), "")
-    End Function
 
     ''' <summary>
     ''' Starts one of the programs the installer puts into C:\neosettings with one argument (the

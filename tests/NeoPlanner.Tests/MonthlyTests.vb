@@ -1,7 +1,7 @@
 Public Class MonthlyTests
 
     ''' <summary>An 80-column MPC observation of 2024-05-01.</summary>
-    Private Shared Function Obs(designation As String, star As String, code As String) As String
+    Friend Shared Function Obs(designation As String, star As String, code As String) As String
         Return designation.PadRight(12) & star & " C2024 05 01.12345612 34 56.78 +12 34 56.7 " & Space(9) & "19.5 V" & Space(6) & code
     End Function
 
@@ -12,7 +12,7 @@ Public Class MonthlyTests
     Private Shared Function Open(h As Harness) As Neo_Planner.Monthly
         h.Settings("K87", " ", Harness.Line("<WAmonthl>", "0900"))
         h.ObsCodes("K87 Danish Observatory", "G96 Mt. Lemmon")
-        File.WriteAllLines("neo/ast/ObsCodesWiki.txt", {"K87 Germany", "G96 United States"})
+        File.WriteAllLines("neo/ast/ObsCodesWiki.txt", {"K87 Germany", "G96 United States", "Z99 United States"})
         DayOne()
         h.Serve("https://www.sample-site.example/MPEC/MPEC_2024_05_02.txt", Obs("     K24J02B", "*", "G96"))
         h.Main()
@@ -49,7 +49,7 @@ Public Class MonthlyTests
                         Assert.Equal("2024.05", monthly.Lbl_vgldat.Text)
                         Assert.Equal({"G96|United States|1|2|2|2|2|0|0|1|1|0|0|3|3",
                                       "K87|Germany|1|2|1|2|1|0|0|1|1|1|1|4|3",
-                                      "Total||2|4|2|4|2|0|0|2|2|1|1|7|5"}, Rows(monthly))
+                                      "Total||2|4|3|4|3|0|0|2|2|1|1|7|6"}, Rows(monthly))
                         Assert.Equal(Color.Red, monthly.ListView.Items(1).ForeColor)
                         Assert.True(File.Exists("neo/obs/MPEC_2024_05_02.txt"))
                     End Sub)
@@ -82,13 +82,31 @@ Public Class MonthlyTests
     End Sub
 
     <Fact>
+    Public Sub SortedByCountryEachCountryHasItsSumsAndOnlyTotalsShowsThemAlone()
+        Harness.Run(Sub(h)
+                        Dim monthly = Open(h)
+                        h.Serve("https://www.sample-site.example/MPEC/MPEC_2024_05_02.txt", String.Join(vbCrLf, {Obs("     K24J02B", "*", "G96"), Obs("     K24J02B", " ", "Z99")}))
+                        CountMay(monthly)
+                        Harness.CallPrivate(monthly, "ListView_ColumnClick", monthly.ListView, New ColumnClickEventArgs(2))
+                        Dim germany = "Total|Germany|1|2|1|2|1|0|0|1|1|1|1|4|3"
+                        Dim states = "Total|United States|1|3|3|3|3|0|0|1|1|0|0|4|4"
+                        Dim total = "Total||2|5|4|5|4|0|0|2|2|1|1|8|7"
+                        Assert.Equal({"K87|Germany|1|2|1|2|1|0|0|1|1|1|1|4|3", germany, "G96|United States|1|2|2|2|2|0|0|1|1|0|0|3|3",
+                                      "Z99|United States|0|1|1|1|1|0|0|0|0|0|0|1|1", states, total}, Rows(monthly))
+                        monthly.CheckBox1.Checked = True
+                        Harness.CallPrivate(monthly, "ListView_ColumnClick", monthly.ListView, New ColumnClickEventArgs(2))
+                        Assert.Equal({germany, states, total}, Rows(monthly))
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ObsCodeSelectFiltersAndRefusesAnUnknownCode()
         Harness.Run(Sub(h)
                         Dim monthly = Open(h)
                         CountMay(monthly)
                         monthly.ObsCodeSelect.Text = "G96"
                         Harness.CallPrivate(monthly, "ObsCodeSelect_Leave", monthly.ObsCodeSelect, EventArgs.Empty)
-                        Assert.Equal("G96|United States|1|2|2|2|2|0|0|1|1|0|0|3|3", Rows(monthly).Single(Function(r) Not r.StartsWith("Total")))
+                        Assert.Equal({"G96|United States|1|2|2|2|2|0|0|1|1|0|0|3|3", "Total||1|2|2|2|2|0|0|1|1|0|0|3|3"}, Rows(monthly))
                         monthly.ObsCodeSelect.Text = "XYZ"
                         Harness.CallPrivate(monthly, "ObsCodeSelect_Leave", monthly.ObsCodeSelect, EventArgs.Empty)
                         Assert.Equal("Observatory XYZ not listed; change your entry, please", monthly.StatusLbl1.Text)

@@ -144,4 +144,49 @@ Public Class ObjectInformationTests
                     End Sub)
     End Sub
 
+    <Fact>
+    Public Sub AllObservationsNameEachObjectAndTellItsKind()
+        Harness.Run(Sub(h)
+                        h.Settings("K87", " ")
+                        File.WriteAllLines("neo/obs/MPEC_2024_05_01.txt", {MonthlyTests.Obs("~0AbC", " ", "K87"), MonthlyTests.Obs("     K25E00C", " ", "K87"),
+                                                                           MonthlyTests.Obs("0029P", " ", "K87"), MonthlyTests.Obs("    CK24A010", " ", "K87")})
+                        h.Main()
+                        Dim all = Neo_Planner.My.MyProject.Forms.MPCAT_Details
+                        all.Show()
+                        all.CheckBox_MPEC.Checked = True
+                        Dim kinds As New List(Of String)
+                        For n = 0 To 3
+                            all.ListView.SelectedItems.Clear()
+                            all.ListView.Items(n).Selected = True
+                            Harness.CallPrivate(all, "ListView_MouseDoubleClick", all.ListView, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                            kinds.Add(all.objektname & " " & all.mpecfile)
+                        Next
+                        Assert.Equal({"660746 numAst", "2025 EC unnAst", "29P numCom", "C/2024 A1 unnCom"}, kinds.ToArray())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EachDoubleClickShowsItsOwnWindowsObject()
+        Harness.Run(Sub(h)
+                        h.Settings("K87", " ")
+                        MonthlyTests.DayOne()
+                        h.Main()
+                        Dim daily = Neo_Planner.My.MyProject.Forms.Observations
+                        daily.Show()
+                        daily.CheckBox_MPEC.Checked = True
+                        For n = 0 To 1
+                            daily.ListView.SelectedItems.Clear()
+                            daily.ListView.Items(n).Selected = True
+                            Harness.CallPrivate(daily, "ListView_MouseDoubleClick", daily.ListView, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                        Next
+                        Neo_Planner.My.MyProject.Forms.Object_Anzeige.Close()
+                        Dim all = Neo_Planner.My.MyProject.Forms.MPCAT_Details
+                        all.Show()
+                        all.CheckBox_MPEC.Checked = True
+                        all.ListView.Items(2).Selected = True
+                        Harness.CallPrivate(all, "ListView_MouseDoubleClick", all.ListView, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                        Assert.Equal("29P", Neo_Planner.My.MyProject.Forms.Object_Anzeige.Lbl_object_name.Text)
+                    End Sub)
+    End Sub
+
 End Class
