@@ -209,7 +209,7 @@ NEXTST001:
                     End If
                 End If
                 'sonstiges
-                If Mid$(s_search, 1, 3) <> "PGC" And Mid$(s_search, 1, 3) <> "NGC" And Mid$(s_search, 1, 2) <> "IC" And lae > 2 Then
+                If Mid$(s_search, 1, 3) <> "PGC" And Mid$(s_search, 1, 3) <> "NGC" And Mid$(s_search, 1, 2) <> "IC" And Len(s_search) > 2 Then
                     sdummy = RTrim$(s_search)
                     sdummy2 = LTrim$(sdummy)
                     t1f = InStr(z225, sdummy2)

@@ -12,6 +12,8 @@ Partial Public Class ExecuteSearch
         ordner3 = Stationsordner.Ordner("<downast>")
         ordnerplanning = Stationsordner.Ordner("<dailyplan>")
         ordnerarchiv = Stationsordner.Ordner("<dailyplanarchiv>")
+        ' The boxes start unticked on a new window, and so do their choices.
+        checkgalaxies = CheckBox_galaxies.Checked : checkNS = CheckBox_NS.Checked : checkEW = CheckBox_EW.Checked
         If kni = 0 Then
             ' The catalogues the main window read at its start: stars of Yale, HIP and Tycho, and
             ' the NGC/IC list spread to fixed columns.
@@ -66,13 +68,15 @@ Partial Public Class ExecuteSearch
     End Function
 
     Private Shared Function dms(grad As Double) As String
-        Return If(grad < 0, "-", "+") & TimeSpan.FromSeconds(Math.Round(Math.Abs(grad) * 3600)).ToString("hh\:mm\:ss")
+        Dim sekunden = Math.Round(Math.Abs(grad) * 3600)
+        Return If(grad < 0, "-", "+") & Format(Fix(sekunden / 3600), "00") & ":" & Format(Fix(sekunden / 60) Mod 60, "00") & ":" & Format(sekunden Mod 60, "00")
     End Function
 
     ''' <summary>
     ''' Checks the fields (the first refused stops with fehler 1), lays the mosaic of Rowsx by
     ''' Columnsx camera fields around RAz/Decz with Overlap % overlap, lists them in ListBox2,
-    ''' picks the catalogue stars of its window and draws the map.
+    ''' picks the catalogue stars of its window and draws the map, with the NGC/IC objects of the
+    ''' window when "with deep sky" is ticked. RA differences go round 24h.
     ''' </summary>
     Private Sub Executesub()
         fehler = 0
@@ -132,8 +136,16 @@ Partial Public Class ExecuteSearch
                 Dim sra = Val(Mid(stern, 1, 2)) * 3600 + Val(Mid(stern, 3, 2)) * 60 + Val(Mid(stern, 5, 6))
                 Dim sdec = (Val(Mid(stern, 13, 2)) + Val(Mid(stern, 16, 2)) / 60 + Val(Mid(stern, 19, 2)) / 3600) * If(Mid(stern, 12, 1) = "-", -1, 1)
                 If Val(Mid(stern, 23, 5)) > Val(Vmaglx.Text) / 10 Then Continue For
-                g.FillEllipse(Brushes.White, CSng(250 - (sra - ra) / 240 * kosinus * masstab - 2), CSng(250 - (sdec - dec) * masstab - 2), 4, 4)
+                g.FillEllipse(Brushes.White, CSng(250 - ((sra - ra + 129600) Mod 86400 - 43200) / 240 * kosinus * masstab - 2), CSng(250 - (sdec - dec) * masstab - 2), 4, 4)
             Next
+            If checkgalaxies Then
+                For n = 1 To kni
+                    Dim nra = (Val(Mid(ngcic(n), 65, 2)) * 3600 + Val(Mid(ngcic(n), 73, 2)) * 60 + Val(Mid(ngcic(n), 81, 4)) - ra + 129600) Mod 86400 - 43200
+                    Dim ndec = (Val(Mid(ngcic(n), 97, 2)) + Val(Mid(ngcic(n), 105, 2)) / 60 + Val(Mid(ngcic(n), 113, 2)) / 3600) * If(Mid(ngcic(n), 89, 1) = "-", -1, 1)
+                    If Math.Abs(nra) > halbra Or Math.Abs(ndec - dec) > Val(Heightm.Text) / 120 Then Continue For
+                    g.DrawEllipse(Pens.Yellow, CSng(250 - nra / 240 * kosinus * masstab - 5), CSng(250 - (ndec - dec) * masstab - 5), 10, 10)
+                Next
+            End If
         End Using
         PictureBox1.Image = bild
     End Sub

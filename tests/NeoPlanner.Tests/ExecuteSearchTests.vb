@@ -11,15 +11,17 @@ Public Class ExecuteSearchTests
     End Sub
 
     ''' <summary>The catalogues as the main window reads them at its start.</summary>
-    Private Shared Function Open(h As Harness) As Neo_Planner.ExecuteSearch
+    Private Shared Function Open(h As Harness, Optional stars As Integer = 2) As Neo_Planner.ExecuteSearch
         Station(h)
         Dim main = h.Main()
         main.bsc5(1) = "004244.300 +41 16 09  04.36"
         main.bsc5(2) = "120000.000 +10 00 00  03.00"
-        main.y2b = 2
+        main.bsc5(3) = "235950.000 +00 00 00  04.36"
+        main.y2b = stars
         main.ngc(1) = String.Join(vbTab, {"N", "224", "x", "x", "x", "x", "x", "x", "0", "42", "44.3", "+", "41", "16", "9"}.Concat(Enumerable.Repeat("", 11)).Concat({"2557", "M 31", "Andromeda Galaxy"}))
         main.y2ngc = 1
         Dim search = Neo_Planner.My.MyProject.Forms.ExecuteSearch
+        Harness.SetField(search, "kni", 0)
         search.Show()
         search.Overlap.Text = "10"
         search.Rowsx.Text = "002"
@@ -70,6 +72,56 @@ Public Class ExecuteSearchTests
                         Assert.Equal("004244", search.RAz.Text)
                         Assert.Equal("+411609", search.Decz.Text)
                         Assert.Equal(4, search.ListBox2.Items.Count)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub DeclinationsFrom24DegreesAreWrittenAsDegrees()
+        Harness.Run(Sub(h)
+                        Dim search = Open(h)
+                        search.Decz.Text = "+690355"
+                        search.But_Execute.PerformClick()
+                        Assert.Equal("+69:03:55", search.Lbl_DecCenter.Text)
+                        Dim json = Newtonsoft.Json.Linq.JObject.Parse(File.ReadAllText("neo/plan/_EP_M31test_JSON-NeoSearch.json"))
+                        Assert.StartsWith("+68:", CStr(json("Targets")(0)("Dec")))
+                    End Sub)
+    End Sub
+
+    ''' <summary>Counts the pixels of one colour on the star map.</summary>
+    Private Shared Function Pixels(search As Neo_Planner.ExecuteSearch, farbe As Color) As Integer
+        Dim bild = CType(search.PictureBox1.Image, Bitmap)
+        For x = 0 To bild.Width - 1
+            For y = 0 To bild.Height - 1
+                If bild.GetPixel(x, y).ToArgb() = farbe.ToArgb() Then Pixels += 1
+            Next
+        Next
+    End Function
+
+    <Fact>
+    Public Sub TheMapDrawsTheNGCObjectsWithDeepSkyAndAStarAcross0h()
+        Harness.Run(Sub(h)
+                        Dim search = Open(h, 3)
+                        search.But_Execute.PerformClick()
+                        Assert.Equal(0, Pixels(search, Color.Yellow))
+                        search.CheckBox_galaxies.Checked = True
+                        search.But_Execute.PerformClick()
+                        Assert.NotEqual(0, Pixels(search, Color.Yellow))
+                        search.RAz.Text = "000030"
+                        search.Decz.Text = "+000000"
+                        search.But_Execute.PerformClick()
+                        Assert.Equal(Color.White.ToArgb(), CType(search.PictureBox1.Image, Bitmap).GetPixel(299, 250).ToArgb())
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub FindTakesAFreeTextNameOnANewWindow()
+        Harness.Run(Sub(h)
+                        Dim search = Open(h)
+                        Harness.SetField(search, "lae", 0)
+                        search.Content.Text = "Andromeda"
+                        search.But_find.PerformClick()
+                        Assert.Equal("004244", search.RAz.Text)
+                        Assert.Equal("", search.StatusLbl1.Text)
                     End Sub)
     End Sub
 
