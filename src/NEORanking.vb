@@ -1,6 +1,6 @@
 ''' <summary>
-''' The objects of ObjectInformation.txt (written by Object Information) ranked by their Earth
-''' MOID, smallest first. A click selects the object in Object Information and Revise.
+''' The objects of Object Information, as it writes them to ObjectInformation.txt, ranked by
+''' their Earth MOID, smallest first. A click selects the object in Object Information and Revise.
 ''' </summary>
 Public Class NEORanking
     Inherits System.Windows.Forms.Form
@@ -20,27 +20,33 @@ Public Class NEORanking
     End Sub
 
     ''' <summary>
-    ''' Reads ObjectInformation.txt again: the object is columns 6-15, the MOID the first number
-    ''' after it with one digit before the point (before it stand counts, a date and names).
+    ''' Ranks the rows objinfo writes to ObjectInformation.txt (the rows of Object Information) by
+    ''' their Earth MOID field, cell 8, smallest first; rows without one (comets, parking stars)
+    ''' are left out.
     ''' </summary>
     Public Sub RefreshMOID()
         If InvokeRequired Then
             Invoke(Sub() RefreshMOID())
             Exit Sub
         End If
-        Dim rang As New List(Of Tuple(Of Double, String))
-        For Each zeile In IO.File.ReadAllLines(Ordner("<dailyplanarchiv>") & "ObjectInformation.txt")
-            Dim moid = Mid(zeile, 17).Split(" "c).FirstOrDefault(Function(w) w Like "#.#*" AndAlso IsNumeric(w))
-            If moid IsNot Nothing Then rang.Add(Tuple.Create(Val(moid), RTrim(Mid(zeile, 6, 10))))
+        Dim zeilen = Object_Information.ListView.Items
+        Dim moid(zeilen.Count) As Double, namen(zeilen.Count) As String, n = 0
+        For Each zeile As ListViewItem In zeilen
+            If zeile.SubItems.Count > 8 AndAlso IsNumeric(zeile.SubItems(8).Text) Then
+                moid(n) = Val(zeile.SubItems(8).Text)
+                namen(n) = RTrim(Mid(zeile.SubItems(1).Text, 1, 10))
+                n = n + 1
+            End If
         Next
+        Array.Sort(moid, namen, 0, n)
         ListView.Clear()
         ListView.Columns.Add("#", 40)
         ListView.Columns.Add("Object", 120)
         ListView.Columns.Add("Earth MOID", 100)
-        For Each objekt In rang.OrderBy(Function(r) r.Item1)
-            Dim row = ListView.Items.Add(CStr(ListView.Items.Count + 1))
-            row.SubItems.Add(objekt.Item2)
-            row.SubItems.Add(objekt.Item1.ToString(Globalization.CultureInfo.InvariantCulture))
+        For k = 0 To n - 1
+            Dim row = ListView.Items.Add(CStr(k + 1))
+            row.SubItems.Add(namen(k))
+            row.SubItems.Add(moid(k).ToString(Globalization.CultureInfo.InvariantCulture))
         Next
     End Sub
 

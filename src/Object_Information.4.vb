@@ -729,8 +729,9 @@ jump80:
                 If Mid(a1(b), 132, 5) = "NEOCP" Then
                     sdummy = Mid(a1(b), 1, 10)
                     score = "   "
+                    Hvalue = "    " : Hvaluen = 0
                     ' Blank-filled slots cannot match a designation unless its first 7 characters
-                    ' are blanks. Without a match the score stays blank.
+                    ' are blanks. Without a match the score and H stay blank.
                     For ke = 1 To 400
                         If Mid(sdummy, 1, 7) = Mid(d1(ke), 1, 7) Then
                             score = Mid(d1(ke), 10, 3)

@@ -31,6 +31,12 @@ Public Class ObjectInformationTests
         Return info.ListView.Items.Cast(Of ListViewItem)().Select(Function(r) Trim(r.SubItems(1).Text)).ToArray()
     End Function
 
+    ''' <summary>A line of the MPC's neocp.txt: score 9-11, update 49-69, observations 79-82, H 90-94, not seen 95-101.</summary>
+    Friend Shared Function Neocp(designation As String, score As String, updated As String, observations As String, h As String) As String
+        Return ReviseTests.Zeile(1, designation, 9, score, 13, "2024 05 01.5", 26, "  12.3456", 35, "+12.3456", 44, "20.5", 49, updated,
+                                 79, observations, 83, "   0.04", 90, h, 95, "   0.123").TrimEnd()
+    End Function
+
     <Fact>
     Public Sub OpeningListsThePlannedObjectsAndWritesTheExport()
         Harness.Run(Sub(h)
@@ -38,19 +44,37 @@ Public Class ObjectInformationTests
                         Assert.Equal({"2024 AB1", "P21abcd", "C/2024 A1", "Park star 1"}, Rows(info))
                         Assert.Equal("PARK", info.ListView.Items(3).SubItems(14).Text)
                         Assert.Equal("0.01234", info.ListView.Items(0).SubItems(8).Text)
+                        ' The NEOCP object has no NEOCP line: no H of its own, none of the row before.
+                        Assert.Equal("", Trim(info.ListView.Items(1).SubItems(9).Text))
                         Assert.Contains("APO", info.ListView1.Items.Cast(Of ListViewItem)().Select(Function(r) Trim(r.SubItems(1).Text)))
                         Assert.Equal(4, File.ReadAllLines("neo/archiv/ObjectInformation.txt").Length)
                     End Sub)
     End Sub
 
     <Fact>
-    Public Sub AfterANEOCPCheckTheListTakesTheNEOCPScores()
+    Public Sub AfterANEOCPCheckTheListTakesTheNEOCPScoresAndChanges()
         Harness.Run(Sub(h)
-                        h.Serve("https://minorplanetcenter.net/iau/NEO/neocp.txt", ReviseTests.Zeile(1, "P21abcd", 10, " 85", 120, "21.0").TrimEnd())
+                        File.WriteAllLines("neo/ast/neocp.txt", {Neocp("P21abcd", " 60", "Updated May 1.50 UT", "   4", " 21.4")})
+                        h.Serve("https://minorplanetcenter.net/iau/NEO/neocp.txt", Neocp("P21abcd", " 85", "Updated May 1.50 UT", "   7", " 21.0") & vbLf & Neocp("A11xyz9", "100", "Added May 1.60 UT", "   3", " 19.5"))
                         Dim info = Open(h)
                         Neo_Planner.My.MyProject.Forms.NEOCPCheck.Show()
-                        Assert.True(File.Exists("neo/plan/bad_objects.txt"))
-                        Assert.Contains("85", info.ListView.Items(1).SubItems(2).Text)
+                        Dim zeile = File.ReadAllLines("neo/plan/neocpoutput.txt").Single()
+                        Assert.Equal({"P21abcd", " 85", "C", " ", "C", "21.0", "C", " ", "   "},
+                                     {Mid(zeile, 1, 7), Mid(zeile, 10, 3), Mid(zeile, 14, 1), Mid(zeile, 92, 1), Mid(zeile, 104, 1), Mid(zeile, 120, 4), Mid(zeile, 125, 1), Mid(zeile, 137, 1), Mid(zeile, 148, 3)})
+                        Assert.Empty(File.ReadAllLines("neo/plan/bad_objects.txt"))
+                        Dim row = info.ListView.Items(1)
+                        Assert.Equal({"85", "21.0", "217"}, {Trim(row.SubItems(2).Text), Trim(row.SubItems(9).Text), Trim(row.SubItems(10).Text)})
+                        Assert.Equal(Color.DarkRed, row.SubItems(9).ForeColor)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub EnterOnARowReloadsTheList()
+        Harness.Run(Sub(h)
+                        Dim info = Open(h)
+                        info.ListView.Items(0).Selected = True
+                        Harness.CallPrivate(info, "ListView_KeyUp", info.ListView, New KeyEventArgs(Keys.Enter))
+                        Assert.Equal({"2024 AB1", "P21abcd", "C/2024 A1", "Park star 1"}, Rows(info))
                     End Sub)
     End Sub
 
@@ -75,7 +99,9 @@ Public Class ObjectInformationTests
     <Fact>
     Public Sub MOIDRankingFollowsTheMOIDAndItsSelection()
         Harness.Run(Sub(h)
+                        File.WriteAllLines("neo/comet/JPL_COM_K87.txt", {ReviseTests.Zeile(3, "C/2024 A1", 135, "1.234")})
                         Dim info = Open(h)
+                        Assert.Equal("1.234", info.ListView.Items(2).SubItems(12).Text)
                         info.But_MOID.PerformClick()
                         Dim ranking = Neo_Planner.My.MyProject.Forms.NEORanking
                         Assert.Equal({"P21abcd", "2024 AB1"}, ranking.ListView.Items.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(1).Text).ToArray())

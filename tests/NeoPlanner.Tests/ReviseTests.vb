@@ -157,13 +157,13 @@ Public Class ReviseTests
     <Fact>
     Public Sub NEOCPCheckMarksAPlannedObjectThatLeftTheNEOCP()
         Harness.Run(Sub(h)
-                        h.Serve("https://minorplanetcenter.net/iau/NEO/neocp.txt", "A11xyz9 100 2024 05 01.5")
+                        h.Serve("https://minorplanetcenter.net/iau/NEO/neocp.txt", ObjectInformationTests.Neocp("A11xyz9", "100", "Added May 1.60 UT", "   3", " 19.5"))
                         Dim revise = Open(h)
                         Dim check = Neo_Planner.My.MyProject.Forms.NEOCPCheck
                         check.Show()
                         Assert.True(check.neocpchk)
                         Assert.StartsWith("P21abcd", File.ReadAllLines("neo/plan/bad_objects.txt").Single())
-                        Assert.Empty(File.ReadAllLines("neo/plan/neocpoutput.txt"))
+                        Assert.Equal("del", Mid(File.ReadAllLines("neo/plan/neocpoutput.txt").Single(), 148, 3))
                         Assert.Equal(Color.DarkRed, revise.ListView.Items(1).SubItems(1).ForeColor)
                     End Sub)
     End Sub
