@@ -537,8 +537,8 @@ Partial Public Class Revise
         ElseIf Item.SubItems(1).ForeColor = Color.ForestGreen Then
             Objekttyp = "Comet"
         ElseIf Item.SubItems(1).ForeColor = Color.Black Then
-            j3 = Val(Item.SubItems(0).ToString)
-            Objekttyp = Mid(a1(j3 + 4), 26, 3) + "  "
+            j3 = Val(Item.SubItems(0).Text)
+            Objekttyp = Mid(a1(j3 + 3), 26, 3) + "  "
         Else
             Objekttyp = "NEO  "
         End If

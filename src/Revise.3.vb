@@ -60,16 +60,17 @@ Partial Public Class Revise
                 Objekttyp = "Comet"
             Else
                 If Item.SubItems(1).ForeColor = Color.Black Then
-                    ' The type code is read from a1 at index position+4. Two spaces pad it to five
-                    ' characters, the same width as "NEOCP", "Comet" and "NEO  ".
-                    j3 = Val(Item.SubItems(0).ToString)             ' Position in ca-Arry
-                    Objekttyp = Mid(a1(j3 + 4), 26, 3) & "  "        ' MPC, MPO, UFO
+                    ' The type code is read from a1 at index position+3, after the three header
+                    ' lines. Two spaces pad it to five characters, the same width as "NEOCP",
+                    ' "Comet" and "NEO  ".
+                    j3 = Val(Item.SubItems(0).Text)             ' Position in ca-Arry
+                    Objekttyp = Mid(a1(j3 + 3), 26, 3) & "  "        ' MPC, MPO, UFO
                 Else
                     Objekttyp = "NEO  "
                 End If
             End If
         End If
-        j3 = Val(Item.SubItems(0).ToString)             ' Position in ca-Arry
+        j3 = Val(Item.SubItems(0).Text)             ' Position in ca-Arry
         raexes = Item.SubItems(4).Text
         decexes = Item.SubItems(5).Text
         ObjVmag = Item.SubItems(9).Text

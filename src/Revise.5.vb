@@ -52,8 +52,9 @@ Partial Public Class Revise
     End Sub
 
     ''' <summary>
-    ''' Reads the active observatory (settings.dat), then its folders, height &lt;WArevise&gt; and start
-    ''' time &lt;executestart&gt;. fehler is 0 on success, 1 without settings.dat, 2 without an
+    ''' Reads the active observatory (settings.dat), then its folders, height &lt;WArevise&gt;, start
+    ''' time &lt;executestart&gt; and NEOfixer key &lt;neofixer&gt;, the day's asteroid list and the
+    ''' NEOfixer list. fehler is 0 on success, 1 without settings.dat, 2 without an
     ''' observatory, 3 without its settings file.
     ''' </summary>
     Private Sub Laden()
@@ -99,6 +100,7 @@ Partial Public Class Revise
                 s_WArevise = Mid(set80, 11, 4)
                 WAheight = Val(s_WArevise)
             End If
+            If Mid(set80, 1, 10) = "<neofixer>" Then s_NEOfixerApiKey = Mid(set80, 11, 32)
             If Mid(set80, 1, 14) = "<executestart>" Then
                 s_executestart = Mid(set80, 15, 4)
                 s_startdatum = Mid(set80, 40, 19)
@@ -111,6 +113,28 @@ Partial Public Class Revise
         ordnerplanning = RTrim(ordner2) & RTrim(s_dailyplan)
         ordnerarchiv = RTrim(ordner2) & RTrim(s_dailyplanarchiv)
         ordnerset = setfile
+        ' The day's asteroid list of the observations folder (the uncertainty of the S key), as
+        ' Object Information reads it: the planning date, up to hour 8 the day before; and the
+        ' NEOfixer list of the asteroid folder.
+        SerialA = Date.Today
+        If s_executestart <> "auto" And Trim(Mid(s_startdatum, 1, 2)) <> "" Then SerialA = DateSerial(Val(Mid(s_startdatum, 1, 4)), Val(Mid(s_startdatum, 6, 2)), Val(Mid(s_startdatum, 9, 2)))
+        If Date.Now.Hour <= 8 Then SerialA = DateAdd("d", -1, SerialA)
+        ed = 0
+        ordner = RTrim(ordner7) & "dokuneo_" & Format(SerialA, "yyyy.MM.dd") & ".txt"
+        If IO.File.Exists(ordner) Then
+            For Each z225 In IO.File.ReadAllLines(ordner)
+                ed = ed + 1
+                c1d(ed) = z225
+            Next
+        End If
+        d9f = 0
+        ordner = RTrim(ordner3) & "NEOfixer_ALL_" & s_obsactiv & ".txt"
+        If IO.File.Exists(ordner) Then
+            For Each z225 In IO.File.ReadAllLines(ordner)
+                d9f = d9f + 1
+                fixall(d9f) = z225
+            Next
+        End If
         ObservatoryCheck()
         StatusLblZeit.Text = Date.Now
         StatusActObs.Text = "Active observatory: " & s_obsactiv

@@ -110,6 +110,7 @@ Public Class Sortout
                     lvwItem.SubItems.Add(Mid(s800, 1, 12))
                     lvwItem.SubItems(1).ForeColor = Color.Blue
                 End If
+                sdummy = ""
                 If Mid(s800, 27, 2) = "RW" Then
                     sdummy = "West"
                 End If

@@ -19,11 +19,11 @@ Public Class ReviseTests
                 Zeile(1, "Star", 7, "Park star 1", 146, "04:30", 166, "004")}
     End Function
 
-    Private Shared Function Open(h As Harness, Optional publish As String = " ") As Neo_Planner.Revise
-        h.Settings("K87", " ", Harness.Line("<executestart>", "auto"), Harness.Line("<WArevise>", "0900"))
+    Private Shared Function Open(h As Harness, Optional publish As String = " ", Optional plan As String() = Nothing, Optional more As String = "") As Neo_Planner.Revise
+        h.Settings("K87", " ", Harness.Line("<executestart>", "auto"), Harness.Line("<WArevise>", "0900"), more)
         If publish <> " " Then h.WriteNeo("settings.dat", Harness.Line("<obslist>", "K87".PadRight(60) & "      " & publish & " K87"))
         h.ObsCodes("K87 Danish Observatory")
-        File.WriteAllLines("neo/plan/orchtemplate.txt", Plan())
+        File.WriteAllLines("neo/plan/orchtemplate.txt", If(plan, ReviseTests.Plan()))
         h.Loader("OrchestratescriptLoad.exe")
         Harness.CallPrivate(h.Main(), "loadsettings")
         Dim revise = Neo_Planner.My.MyProject.Forms.Revise
@@ -123,6 +123,35 @@ Public Class ReviseTests
     End Sub
 
     <Fact>
+    Public Sub SOnABlackRowWritesItsTypeAndUncertaintyAndEShowsItsType()
+        Harness.Run(Sub(h)
+                        Dim lines = Plan().Take(6).Concat({Zeile(1, "MPL", 5, "2011 QF48", 26, "MPO", 30, "2024.05.01", 41, "23:00", 47, "01:23:45.678", 60, "+12:34:56", 132, "NEO  ", 166, "004", 210, "001"),
+                                                          Zeile(1, "Star", 7, "Park star 1", 146, "04:30", 166, "005")}).ToArray()
+                        File.WriteAllLines("neo/obs/dokuneo_" & Format(If(Date.Now.Hour > 8, Date.Today, Date.Today.AddDays(-1)), "yyyy.MM.dd") & ".txt", {Zeile(10, "2011 QF48", 125, "3")})
+                        Dim revise = Open(h, plan:=lines, more:=Harness.Line("<maxbel>"))
+                        Key(revise, 3, Keys.S)
+                        Dim maxbel = h.ReadNeo("settings_K87.dat").Single(Function(l) l.StartsWith("<maxbel>"))
+                        Assert.Equal({"2011 QF48", "MPO  ", "3"}, {RTrim(Mid(maxbel, 81, 14)), Mid(maxbel, 101, 5), Mid(maxbel, 121, 1)})
+                        h.Typed.Enqueue("2")
+                        Key(revise, 3, Keys.E)
+                        Assert.Equal("Ephemeris 2011 QF48 (MPO)", Neo_Planner.My.MyProject.Forms.Eph_Detail.Text)
+                    End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub NEOFixerWillObserveReportsThePlannedNEOsOfItsList()
+        Harness.Run(Sub(h)
+                        File.WriteAllLines("neo/ast/NEOfixer_ALL_K87.txt", {Zeile(1, "AB1fix", 10, "2024 AB1", 80, "."), Zeile(1, "XY9fix", 10, "2024 XY9", 80, ".")})
+                        h.Serve("https://neofixerapi.arizona.edu/report/?key=fixerkey&site=K87&object=AB1fix&status=will_observe", "{""result"":""ok""}")
+                        Dim revise = Open(h, more:=Harness.Line("<neofixer>", "fixerkey"))
+                        revise.But_fixerobserve.PerformClick()
+                        Assert.Contains("Number of successfully transferred objects to NEO Fixer:  1", h.Said)
+                        Dim liste = File.ReadAllLines("neo/ast/NEOfixer_ALL_K87.txt")
+                        Assert.Equal({"X", " "}, {Mid(liste(0), 75, 1), Mid(liste(1), 75, 1)})
+                    End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveListWritesTextAndCsvAndPublishesThePage()
         Harness.Run(Sub(h)
                         Dim page = {"<html><head><title>x</title></head><body>", "<p>Schedule for</p>", "<table>", "<tr>"}.Concat(
@@ -175,11 +204,13 @@ Public Class ReviseTests
                         File.WriteAllLines("C:\neosettings\settings_K87.dat", h.ReadNeo("settings_K87.dat").Select(
                             Function(l) If(l.StartsWith("<dailyplan>"), Harness.Line("<dailyplan>", "plan/").Substring(0, 59) & "2024.05.01", l)))
                         File.WriteAllLines("neo/obs/dokusortout_K87_2024.05.01.txt", {ReviseTests.Zeile(1, "2024 XY1", 27, "MO", 48, "12 34 56.7 +12 34 56"),
-                                                                                      ReviseTests.Zeile(1, "P21zzzz NEOCP", 27, "RW")})
+                                                                                      ReviseTests.Zeile(1, "P21zzzz NEOCP", 27, "RW"), ReviseTests.Zeile(1, "2024 XY2", 27, "ZZ")})
                         Dim sortout = Neo_Planner.My.MyProject.Forms.Sortout
                         sortout.Show()
-                        Assert.Equal(2, sortout.ListView3.Items.Count)
+                        Assert.Equal(3, sortout.ListView3.Items.Count)
                         Assert.Equal("2024 XY1", Trim(sortout.ListView3.Items(0).SubItems(1).Text))
+                        ' A reason not listed shows none, not the reason of the row before.
+                        Assert.Equal({"Moon", "West", ""}, sortout.ListView3.Items.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(2).Text).ToArray())
                     End Sub)
     End Sub
 
