@@ -6,9 +6,9 @@ Partial Public Class Monthly
     ''' so the caller must set nummer before the call and read it afterwards.
     ''' </summary>
     Private Shared Sub Konvnummer()
-        ' This is a string comparison, not a numeric one: "00", "99" and codes starting with a
-        ' letter fall to the Else branch.
-        If nummer > "00" And nummer < "99" Then
+        ' This is a string comparison, not a numeric one: "00" and codes starting with a letter
+        ' fall to the Else branch.
+        If nummer > "00" And nummer <= "99" Then
             ' A leading zero is dropped and the digit left-aligned, e.g. "07" becomes "7  ";
             ' otherwise "42" becomes "42 ".
             If Mid(nummer, 1, 1) = "0" Then

@@ -98,9 +98,10 @@ Partial Public Class Monthly
 
     ''' <summary>
     ''' Lists the stations 1..e9 in the order of the last sort (sortx), only the one typed in
-    ''' ObsCodeSelect if any; the active station red, members green, then a row of the sums of the
-    ''' stations listed. Sorted by country, each country ends with a row of its stations' sums, and
-    ''' "only totals" (check_totals) leaves out the stations' own rows.
+    ''' ObsCodeSelect if any; the active station red, members green, then a Total row: for all
+    ''' stations with the objects as monatsdatei counted them, each once, for a typed station the
+    ''' sums of the rows listed. Sorted by country, each country ends with a row of its stations'
+    ''' sums, and "only totals" (check_totals) leaves out the stations' own rows.
     ''' </summary>
     Private Sub Liste_fuellen()
         ListView.Clear()
@@ -111,18 +112,17 @@ Partial Public Class Monthly
                 "comet objects", "all observations", "all objects"}
             ListView.Columns.Add(titel, If(titel = "Observatory" Or titel = "Country", 120, 75))
         Next
-        sternsum = 0 : mpecsum = 0 : mpecobjsum = 0 : neocpsum = 0 : neocpobjsum = 0 : newcometsum = 0 : newcometobjsum = 0
-        dailiesum = 0 : dailieobjsum = 0 : cometsum = 0 : cometobjsum = 0 : observationsum = 0 : observationobjsum = 0
+        sternsum = 0 : mpecsum = 0 : neocpsum = 0 : newcometsum = 0 : dailiesum = 0 : cometsum = 0 : observationsum = 0
         d = 0
         landsum = 0
+        Laendernull()
         For rang = 1 To e9
             Dim code = stationsfolge(rang)
             If Trim(ObsCodeSelect.Text) <> "" And code <> Trim(ObsCodeSelect.Text) Then Continue For
             i = Array.IndexOf(obscodes, code, 1, e9)
             If landsum = 0 Or obscodesland(i) <> landgrp Then
                 If sortx = "land" And landsum > 0 Then Laendersumme()
-                csternsum = 0 : cmpecsum = 0 : cmpecobjsum = 0 : cneocpsum = 0 : cneocpobjsum = 0 : cnewcometsum = 0 : cnewcometobjsum = 0
-                cdailiesum = 0 : cdailieobjsum = 0 : ccometsum = 0 : ccometobjsum = 0 : cobservationsum = 0 : cobservationobjsum = 0
+                Laendernull()
                 landgrp = obscodesland(i)
             End If
             landsum = landsum + 1
@@ -140,17 +140,27 @@ Partial Public Class Monthly
                 zeile.ForeColor = Color.Green
             End If
             If Not (sortx = "land" And check_totals) Then ListView.Items.Add(zeile)
-            sternsum += sterns(i) : mpecsum += mpecs(i) : mpecobjsum += mpecsobj(i) : neocpsum += neocps(i) : neocpobjsum += neocpsobj(i)
-            newcometsum += newcomets(i) : newcometobjsum += newcometsobj(i) : dailiesum += dailies(i) : dailieobjsum += dailiesobj(i)
-            cometsum += comets(i) : cometobjsum += cometsobj(i) : observationsum += observations(i) : observationobjsum += observationsobj(i)
+            sternsum += sterns(i) : mpecsum += mpecs(i) : neocpsum += neocps(i) : newcometsum += newcomets(i) : dailiesum += dailies(i)
+            cometsum += comets(i) : observationsum += observations(i)
             csternsum += sterns(i) : cmpecsum += mpecs(i) : cmpecobjsum += mpecsobj(i) : cneocpsum += neocps(i) : cneocpobjsum += neocpsobj(i)
             cnewcometsum += newcomets(i) : cnewcometobjsum += newcometsobj(i) : cdailiesum += dailies(i) : cdailieobjsum += dailiesobj(i)
             ccometsum += comets(i) : ccometobjsum += cometsobj(i) : cobservationsum += observations(i) : cobservationobjsum += observationsobj(i)
         Next
         If sortx = "land" And landsum > 0 Then Laendersumme()
-        Summenzeile("", {sternsum, mpecsum, mpecobjsum, neocpsum, neocpobjsum, newcometsum, newcometobjsum, dailiesum, dailieobjsum,
-                cometsum, cometobjsum, observationsum, observationobjsum})
+        If Trim(ObsCodeSelect.Text) = "" Then
+            Summenzeile("", {sternsum, mpecsum, mpecobjsum, neocpsum, neocpobjsum, newcometsum, newcometobjsum, dailiesum, dailieobjsum,
+                    cometsum, cometobjsum, observationsum, observationobjsum})
+        Else
+            landgrp = ""
+            Laendersumme()
+        End If
         Me.Cursor = Cursors.Default
+    End Sub
+
+    ''' <summary>Starts the sums of a country, or of the rows of a typed station.</summary>
+    Private Sub Laendernull()
+        csternsum = 0 : cmpecsum = 0 : cmpecobjsum = 0 : cneocpsum = 0 : cneocpobjsum = 0 : cnewcometsum = 0 : cnewcometobjsum = 0
+        cdailiesum = 0 : cdailieobjsum = 0 : ccometsum = 0 : ccometobjsum = 0 : cobservationsum = 0 : cobservationobjsum = 0
     End Sub
 
     ''' <summary>The row of the sums of the country landgrp.</summary>

@@ -29,6 +29,8 @@ Public Class Monthly_Details
             Exit Sub
         End If
         Dim station = Mid(Trim(Monthly.sternwarte), 1, 3)
+        ' Before a period is chosen the list stays empty.
+        If Monthly.jahrpub = "" Then ListView.Items.Clear() : Exit Sub
         Dim jahresmodus = Monthly.Lbl_vgldat.BackColor = Color.Gray
         Dim von = New Date(CInt(Monthly.jahrpub), CInt(Monthly.monatpub), 1)
         Dim bis = If(jahresmodus, New Date(von.Year, 12, 31), von.AddMonths(1).AddDays(-1))

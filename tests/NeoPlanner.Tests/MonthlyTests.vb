@@ -49,7 +49,7 @@ Public Class MonthlyTests
                         Assert.Equal("2024.05", monthly.Lbl_vgldat.Text)
                         Assert.Equal({"G96|United States|1|2|2|2|2|0|0|1|1|0|0|3|3",
                                       "K87|Germany|1|2|1|2|1|0|0|1|1|1|1|4|3",
-                                      "Total||2|4|3|4|3|0|0|2|2|1|1|7|6"}, Rows(monthly))
+                                      "Total||2|4|2|4|2|0|0|2|2|1|1|7|5"}, Rows(monthly))
                         Assert.Equal(Color.Red, monthly.ListView.Items(1).ForeColor)
                         Assert.True(File.Exists("neo/obs/MPEC_2024_05_02.txt"))
                     End Sub)
@@ -90,7 +90,7 @@ Public Class MonthlyTests
                         Harness.CallPrivate(monthly, "ListView_ColumnClick", monthly.ListView, New ColumnClickEventArgs(2))
                         Dim germany = "Total|Germany|1|2|1|2|1|0|0|1|1|1|1|4|3"
                         Dim states = "Total|United States|1|3|3|3|3|0|0|1|1|0|0|4|4"
-                        Dim total = "Total||2|5|4|5|4|0|0|2|2|1|1|8|7"
+                        Dim total = "Total||2|5|2|5|2|0|0|2|2|1|1|8|5"
                         Assert.Equal({"K87|Germany|1|2|1|2|1|0|0|1|1|1|1|4|3", germany, "G96|United States|1|2|2|2|2|0|0|1|1|0|0|3|3",
                                       "Z99|United States|0|1|1|1|1|0|0|0|0|0|0|1|1", states, total}, Rows(monthly))
                         monthly.CheckBox1.Checked = True
@@ -111,6 +111,9 @@ Public Class MonthlyTests
                         Harness.CallPrivate(monthly, "ObsCodeSelect_Leave", monthly.ObsCodeSelect, EventArgs.Empty)
                         Assert.Equal("Observatory XYZ not listed; change your entry, please", monthly.StatusLbl1.Text)
                         Assert.Equal(2, monthly.ListView.Items.Count)
+                        monthly.ObsCodeSelect.Text = ""
+                        Harness.CallPrivate(monthly, "ObsCodeSelect_Leave", monthly.ObsCodeSelect, EventArgs.Empty)
+                        Assert.Equal("Total||2|4|2|4|2|0|0|2|2|1|1|7|5", Rows(monthly)(2))
                     End Sub)
     End Sub
 
@@ -143,12 +146,16 @@ Public Class MonthlyTests
     Public Sub DetailsListTheStationsObjectsAndOpenOne()
         Harness.Run(Sub(h)
                         Dim monthly = Open(h)
-                        CountMay(monthly)
-                        monthly.ListView.Items(1).Selected = True
+                        monthly.ListView.Items(0).Selected = True
                         Harness.CallPrivate(monthly, "ListView_MouseDoubleClick", monthly.ListView, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
                         Dim details = Neo_Planner.My.MyProject.Forms.Monthly_Details
                         Assert.True(details.Visible)
-                        Assert.Equal({"2024 JA1", "2024 JB1", "29P"}, details.ListView.Items.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(1).Text).ToArray())
+                        Assert.Empty(details.ListView.Items)
+                        File.AppendAllLines("neo/obs/MPEC_2024_05_01.txt", {Obs("     K24E99A", " ", "K87")})
+                        CountMay(monthly)
+                        monthly.ListView.Items(1).Selected = True
+                        Harness.CallPrivate(monthly, "ListView_MouseDoubleClick", monthly.ListView, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                        Assert.Equal({"2024 JA1", "2024 JB1", "29P", "2024 EA99"}, details.ListView.Items.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(1).Text).ToArray())
                         details.CheckBox_MPEC.Checked = True
                         details.ListView.Items(0).Selected = True
                         Harness.CallPrivate(details, "ListView_MouseDoubleClick", details.ListView, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
