@@ -128,7 +128,7 @@ Partial Public Class ExecuteSearch
         Using g = Graphics.FromImage(bild)
             g.Clear(Color.Black)
             For Each feld In felder
-                Dim fx = 250 - (feld.Item2 - ra) / 240 * kosinus * masstab, fy = 250 - (feld.Item3 - dec) * masstab
+                Dim fx = 250 - ((feld.Item2 - ra + 129600) Mod 86400 - 43200) / 240 * kosinus * masstab, fy = 250 - (feld.Item3 - dec) * masstab
                 g.DrawRectangle(Pens.Red, CSng(fx - breite / 120 * masstab), CSng(fy - hoehe / 120 * masstab), CSng(breite / 60 * masstab), CSng(hoehe / 60 * masstab))
             Next
             For n = 1 To y

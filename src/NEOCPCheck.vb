@@ -3,7 +3,8 @@
 ''' the asteroid folder) with the current list (MPC layout: designation 1-7, score 9-11, update
 ''' 49-69, observations 79-82, H 90-94, not seen 95-101). neocpoutput.txt gets a line for each in
 ''' the readers' layout: designation 1-7, score 10-12, H 120-123, "C" in 14, 92, 104, 125 and 137
-''' for a changed score, update, observations, H and not seen, "new" or "del" in 148-150;
+''' for a changed score, update, observations, H and not seen, "new" or "del" in 148-150,
+''' 152-161 blank;
 ''' bad_objects.txt the plan lines of those gone. Revise and Object Information then reload.
 ''' </summary>
 Public Class NEOCPCheck
@@ -25,6 +26,8 @@ Public Class NEOCPCheck
         Try
             My.Computer.Network.DownloadFile("https://minorplanetcenter.net/iau/NEO/neocp.txt", ordner3 & "neocp.txt", "", "", False, 50000, True)
         Catch ex As Exception
+            ' The download has removed the old list; it is written back for the next check.
+            If vorher.Length > 0 Then IO.File.WriteAllLines(ordner3 & "neocp.txt", vorher)
             MessageBox.Show(ex.Message, "Download Error of neocp.txt, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End Try
@@ -33,7 +36,7 @@ Public Class NEOCPCheck
         For Each zeile In IO.File.ReadAllLines(ordnerplanning & "orchtemplate.txt")
             If Mid(zeile, 132, 5) <> "NEOCP" Then Continue For
             Dim alt = Listenzeile(vorher, Mid(zeile, 1, 7)), neu = Listenzeile(neocp, Mid(zeile, 1, 7))
-            Dim aus = Space(152)
+            Dim aus = Space(161)
             Mid(aus, 1, 7) = Mid(zeile, 1, 7)
             If neu = "" Then
                 ' Gone: score and H as the planning saw them.

@@ -155,13 +155,13 @@ Partial Public Class Object_Information
 
     Private Sub ListView_KeyUp(sender As Object, e As KeyEventArgs) Handles ListView.KeyUp
         If e.KeyCode = Keys.Enter Then
-            ' Enter reloads the list once for every selected row. The loop keeps its own counter,
-            ' as the reload's loops use the shared i.
-            For i As Integer = ListView.SelectedIndices.Count - 1 To 0 Step -1
+            ' Enter reloads the list once, for the last selected row, as the S key's loop below.
+            For i = ListView.SelectedIndices.Count - 1 To 0 Step -1
                 Item = ListView.Items(ListView.SelectedIndices(i))
                 orchinfo()
                 Templateladen()
                 Liste_fuellen()
+                Exit For
             Next i
         End If
 

@@ -330,8 +330,10 @@ Partial Public Class Revise
                     sdummy = Mid(timelocal, 1, 2) & Mid(timelocal, 4, 2) : Mid(set80, 65, 4) = sdummy
                     sdummy = Mid(exptime, 1, 5) : Mid(set80, 70, 5) = sdummy
                     Mid(set80, 75, 3) = numimages
-                    ' Objekt is written at its full length, so a long name runs on past column 95;
-                    ' originx is written last and takes column 95 back.
+                    ' The name's columns 81-94 are blanked, then Objekt is written at its full
+                    ' length, so a long name runs on past column 95; originx is written last and
+                    ' takes column 95 back.
+                    Mid(set80, 81, 14) = Space(14)
                     laenge = Len(Objekt) : Mid(set80, 81, laenge) = Objekt
                     laenge = Len(Objekttyp) : Mid(set80, 101, laenge) = Objekttyp
                     Mid(set80, 111, 6) = Objtrail 's/min

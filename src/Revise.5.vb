@@ -88,6 +88,7 @@ Partial Public Class Revise
             Exit Sub
         End If
         Lbl_obs.Text = "   "
+        s_NEOfixerApiKey = ""
         For Each set80 In IO.File.ReadAllLines(setfile)
             If Mid(set80, 1, 7) = "<drive>" Then s_drive = Mid(set80, 8, 10)
             If Mid(set80, 1, 12) = "<basefolder>" Then s_basefolder = Mid(set80, 13, 20)

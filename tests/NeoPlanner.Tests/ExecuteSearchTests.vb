@@ -98,11 +98,12 @@ Public Class ExecuteSearchTests
     End Function
 
     <Fact>
-    Public Sub TheMapDrawsTheNGCObjectsWithDeepSkyAndAStarAcross0h()
+    Public Sub TheMapDrawsTheNGCObjectsWithDeepSkyAndStarsAndFramesAcross0h()
         Harness.Run(Sub(h)
                         Dim search = Open(h, 3)
                         search.But_Execute.PerformClick()
                         Assert.Equal(0, Pixels(search, Color.Yellow))
+                        Dim rot = Pixels(search, Color.Red)
                         search.CheckBox_galaxies.Checked = True
                         search.But_Execute.PerformClick()
                         Assert.NotEqual(0, Pixels(search, Color.Yellow))
@@ -110,6 +111,7 @@ Public Class ExecuteSearchTests
                         search.Decz.Text = "+000000"
                         search.But_Execute.PerformClick()
                         Assert.Equal(Color.White.ToArgb(), CType(search.PictureBox1.Image, Bitmap).GetPixel(299, 250).ToArgb())
+                        Assert.Equal(rot, Pixels(search, Color.Red))
                     End Sub)
     End Sub
 

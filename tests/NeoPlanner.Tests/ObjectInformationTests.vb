@@ -65,14 +65,26 @@ Public Class ObjectInformationTests
                         Dim row = info.ListView.Items(1)
                         Assert.Equal({"85", "21.0", "217"}, {Trim(row.SubItems(2).Text), Trim(row.SubItems(9).Text), Trim(row.SubItems(10).Text)})
                         Assert.Equal(Color.DarkRed, row.SubItems(9).ForeColor)
+                        ' A failed fetch keeps the list; the next check finds the object gone: a black "del".
+                        Dim liste = File.ReadAllLines("neo/ast/neocp.txt")
+                        File.Delete(WebStandIn.WebHosts.FileFor(New Uri("https://minorplanetcenter.net/iau/NEO/neocp.txt")))
+                        Neo_Planner.My.MyProject.Forms.NEOCPCheck.Close()
+                        Neo_Planner.My.MyProject.Forms.NEOCPCheck.Show()
+                        Assert.Equal(liste, File.ReadAllLines("neo/ast/neocp.txt"))
+                        h.Serve("https://minorplanetcenter.net/iau/NEO/neocp.txt", Neocp("A11xyz9", "100", "Added May 1.60 UT", "   3", " 19.5"))
+                        Neo_Planner.My.MyProject.Forms.NEOCPCheck.Close()
+                        Neo_Planner.My.MyProject.Forms.NEOCPCheck.Show()
+                        Dim gone = info.ListView.Items(1).SubItems(11)
+                        Assert.Equal({"del", Color.Black.Name}, {gone.Text, gone.ForeColor.Name})
                     End Sub)
     End Sub
 
     <Fact>
-    Public Sub EnterOnARowReloadsTheList()
+    Public Sub EnterOnRowsReloadsTheList()
         Harness.Run(Sub(h)
                         Dim info = Open(h)
                         info.ListView.Items(0).Selected = True
+                        info.ListView.Items(1).Selected = True
                         Harness.CallPrivate(info, "ListView_KeyUp", info.ListView, New KeyEventArgs(Keys.Enter))
                         Assert.Equal({"2024 AB1", "P21abcd", "C/2024 A1", "Park star 1"}, Rows(info))
                     End Sub)

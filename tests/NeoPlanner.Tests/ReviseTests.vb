@@ -128,7 +128,7 @@ Public Class ReviseTests
                         Dim lines = Plan().Take(6).Concat({Zeile(1, "MPL", 5, "2011 QF48", 26, "MPO", 30, "2024.05.01", 41, "23:00", 47, "01:23:45.678", 60, "+12:34:56", 132, "NEO  ", 166, "004", 210, "001"),
                                                           Zeile(1, "Star", 7, "Park star 1", 146, "04:30", 166, "005")}).ToArray()
                         File.WriteAllLines("neo/obs/dokuneo_" & Format(If(Date.Now.Hour > 8, Date.Today, Date.Today.AddDays(-1)), "yyyy.MM.dd") & ".txt", {Zeile(10, "2011 QF48", 125, "3")})
-                        Dim revise = Open(h, plan:=lines, more:=Harness.Line("<maxbel>"))
+                        Dim revise = Open(h, plan:=lines, more:=Harness.Line("<maxbel>", "2024 AB12345", 81))
                         Key(revise, 3, Keys.S)
                         Dim maxbel = h.ReadNeo("settings_K87.dat").Single(Function(l) l.StartsWith("<maxbel>"))
                         Assert.Equal({"2011 QF48", "MPO  ", "3"}, {RTrim(Mid(maxbel, 81, 14)), Mid(maxbel, 101, 5), Mid(maxbel, 121, 1)})
@@ -148,6 +148,11 @@ Public Class ReviseTests
                         Assert.Contains("Number of successfully transferred objects to NEO Fixer:  1", h.Said)
                         Dim liste = File.ReadAllLines("neo/ast/NEOfixer_ALL_K87.txt")
                         Assert.Equal({"X", " "}, {Mid(liste(0), 75, 1), Mid(liste(1), 75, 1)})
+                        h.WriteNeo("settings_K87.dat", h.ReadNeo("settings_K87.dat").Where(Function(l) Not l.StartsWith("<neofixer>")).ToArray())
+                        revise.Close()
+                        Neo_Planner.My.MyProject.Forms.Revise.Show()
+                        Neo_Planner.My.MyProject.Forms.Revise.But_fixerobserve.PerformClick()
+                        Assert.Equal("Number of successfully transferred objects to NEO Fixer:  0", h.Said.Last())
                     End Sub)
     End Sub
 
