@@ -109,9 +109,9 @@ Partial Public Class Execute
         z50 = "  "
         ListBox1.Items.Add(z50)
 
-        ' The final size replaces the 407 x 700 set at the start. 330 px is 22 rows of 15 px,
-        ' while this text has 23 items. Width example: laenge = 120 gives 600 px.
-        ListBox1.Height = 330
+        ' The final size replaces the 407 x 700 set at the start. 345 px is 23 rows of 15 px,
+        ' one for each item of this text. Width example: laenge = 120 gives 600 px.
+        ListBox1.Height = 345
         ListBox1.Width = laenge * 5
 
         ' Showing also highlights this label. The Else branch is what runs on a second click or on
