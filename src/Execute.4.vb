@@ -15,13 +15,13 @@ Partial Public Class Execute
 
     Private Sub But_Print_Click(sender As Object, e As EventArgs) Handles But_Print.Click
         SerialB = DateTime.Now
-        ' "hh" is the 12-hour clock, so 14:05:09 becomes 02-05-09.
-        vgldat2 = Format(SerialB, "yyyy-MM-dd-hh-mm-ss")
+        ' "HH" is the 24-hour clock, so 14:05:09 becomes 14-05-09.
+        vgldat2 = Format(SerialB, "yyyy-MM-dd-HH-mm-ss")
         Dim f As Form = Form.ActiveForm
         Using bmp As New Bitmap(f.Width, f.Height)
             f.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
             ' ordnerarchiv is joined without a separator, so it must already end with one.
-            bmp.Save(ordnerarchiv + "ExecutePlanning_" + Trim(vgldat2) + ".jpg")
+            bmp.Save(ordnerarchiv + "ExecutePlanning_" + Trim(vgldat2) + ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         StatusLbl1.Text = "Execute Search Hardcopy saved to: " + ordnerarchiv + "ExecutePlanning_" + Trim(vgldat2) + ".jpg"
     End Sub
