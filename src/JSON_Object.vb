@@ -9,15 +9,16 @@ Module JSON_Object
         ' ordnerobject must hold the file path before this is called. FileMode.Open throws if the
         ' file does not exist.
         Dim jsonFile As New FileStream(ordnerobject, FileMode.Open)
-        Dim sr As New StreamReader(jsonFile)
-        'Lesen der ersten Zeile weil das JSON nur aus einer Zeile mit den gesammelten Daten besteht
-        Dim data As String = sr.ReadLine
-        'Abholen der moid aus der ersten Zeile und setzen als String
-        Dim Obj As JObject = JObject.Parse(data)
-        ' The moid is kept as text and is not converted to a number here.
-        Object_moid = Obj("moid")
+        Using sr As New StreamReader(jsonFile)
+            'Lesen der ersten Zeile weil das JSON nur aus einer Zeile mit den gesammelten Daten besteht
+            Dim data As String = sr.ReadLine
+            'Abholen der moid aus der ersten Zeile und setzen als String
+            Dim Obj As JObject = JObject.Parse(data)
+            ' The moid is kept as text and is not converted to a number here.
+            Object_moid = Obj("moid")
 
-        sr.Close()
+            sr.Close()
+        End Using
     End Sub
 
 
