@@ -6,7 +6,7 @@ Imports Newtonsoft.Json
 ''' </summary>
 Public Class Rootobject2
     Public Property count As String
-    Public Property _object As _Object
+    <JsonProperty("object")> Public Property _object As _Object
     Public Property signature As Signature
     Public Property orbits As Orbits
     Public Property eph As Eph
