@@ -406,9 +406,9 @@ Partial Public Class Monthly
                                 ' columns 1-8.
                                 dailies(i3) += 1
 
-                                ' The per-station daily search and insert use only the first 1000
-                                ' of the 10000 slots, while the shared list below uses all 10000.
-                                For o2 = 1 To 1000
+                                ' The per-station daily search and insert use all 10000 slots,
+                                ' as does the shared list below.
+                                For o2 = 1 To 10000
                                     If Mid(z120, 1, 1) = " " Then
                                         If dailiesobsobj(o1, o2) = Mid(z120, 6, 8) Then
                                             obscheckd = "J"
@@ -422,7 +422,7 @@ Partial Public Class Monthly
                                     End If
                                 Next
                                 If obscheckd = "N" Then
-                                    For o2 = 1 To 1000
+                                    For o2 = 1 To 10000
                                         If dailiesobsobj(o1, o2) = "        " Then
                                             If Mid(z120, 1, 1) = " " Then
                                                 dailiesobsobj(o1, o2) = Mid(z120, 6, 8)
