@@ -5,7 +5,7 @@ Partial Public Class Monthly
         Cursor = Cursors.WaitCursor
         SerialB = Date.Now
         ' This timestamp names all three archive files, so later clicks get new files.
-        vgldat4 = Format(SerialB, "yyyy-MM-dd-hh-mm-ss")
+        vgldat4 = Format(SerialB, "yyyy-MM-dd-HH-mm-ss")
         If datselect = "M" Then vgldatJJ = Trim(jahrs) : vgldatMM = monats
         ' A yearly snapshot writes two spaces as its month field. Any other datselect keeps the
         ' values from the previous click.
@@ -15,7 +15,7 @@ Partial Public Class Monthly
         Dim frm = Form.ActiveForm
         Using bmp As New Bitmap(frm.Width, frm.Height)
             frm.DrawToBitmap(bmp, New Drawing.Rectangle(0, 0, bmp.Width, bmp.Height))
-            bmp.Save(ordnerarchiv & "Monthly_" & Trim(vgldat4) & ".jpg")
+            bmp.Save(ordnerarchiv & "Monthly_" & Trim(vgldat4) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End Using
 
         str1 = ""                                                    'ListView text save
