@@ -130,7 +130,7 @@ Partial Public Class NEOPlanner
                 Dim z112 As IO.DirectoryInfo() = (New IO.DirectoryInfo(ordner3)).GetDirectories("*.*", IO.SearchOption.AllDirectories)
                 i = z112.Length
 
-                For y11 As Integer = 0 To i
+                For y11 As Integer = 0 To i - 1
                     Try
                         z112(y11).Delete(True)
                     Catch ex11 As Exception
