@@ -42,6 +42,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of Neo Planner.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/update_CometasObs_vbparm.exe"
@@ -52,6 +53,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of update_CometasObs_vbparm.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/MPCephemLoad.exe"
@@ -62,6 +64,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of MPCephemLoad.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeocpLoad.exe"
@@ -72,6 +75,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of NeocpLoad.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeoelementsLoad.exe"
@@ -82,6 +86,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of NeoelementsLoad.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeoelementsselectLoad.exe"
@@ -92,6 +97,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of NeoelementsselectLoad.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeoelementssortLoad.exe"
@@ -102,6 +108,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of NeoelementssortLoad.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/OrchestratescriptLoad.exe"
@@ -112,6 +119,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of OrchestratescriptLoad.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
 
         Try
@@ -123,6 +131,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of NeoPlannerUpdater.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
 
         Try
@@ -134,6 +143,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of WinSCP.exe, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/WinSCPnet.dll"
@@ -144,6 +154,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of WinSCPnet.dll, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/Newtonsoft.Json.dll"
@@ -154,6 +165,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of Newtonsoft.Json.dll, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/Newtonsoft.Json.xml"
@@ -164,6 +176,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of Newtonsoft.Json.xml, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/NeoPlannerIcon.ico"
@@ -174,6 +187,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of NeoPlannerIcon.ico, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/ObsCodes.txt"
@@ -184,6 +198,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of ObsCodes.txt, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/settings_init.dat"
@@ -194,6 +209,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of settings_init.dat, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         Try
             sUrl = "https://www.planner-downloads.example/Neoplanner/settings_XYZ.dat"
@@ -204,6 +220,7 @@ Partial Public Class [NEOPlanner]
             response = MessageBox.Show(ex.Message, "Download Error of settings_XXX.dat, check your Internet connection", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
             Application.Exit()
+            Exit Sub
         End Try
         StatusLbl1.Text = "The last Version of Neo Planner is loaded."
         Cursor = Cursors.Default
@@ -254,12 +271,12 @@ Partial Public Class [NEOPlanner]
 
     Private Sub But_Print_Click(sender As Object, e As EventArgs) Handles But_Print.Click ' screenshot
         SerialB = Date.Now
-        vgldat2 = Format(SerialB, "yyyy-MM-dd-hh-mm-ss")
+        vgldat2 = Format(SerialB, "yyyy-MM-dd-HH-mm-ss")
         Dim frm As Form = Form.ActiveForm
 
         Using bmp As New Bitmap(frm.Width, frm.Height)
             frm.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
-            bmp.Save(ordnerarchiv & "NEOPlanner_" & Trim(vgldat2) & ".jpg") ' Speicherort
+            bmp.Save(ordnerarchiv & "NEOPlanner_" & Trim(vgldat2) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg) ' Speicherort
         End Using
         StatusLbl1.Text = "Screen Hardcopy saved to: " & ordnerarchiv & "NEOPlanner_" & Trim(vgldat2) & ".jpg"
 
