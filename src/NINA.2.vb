@@ -81,7 +81,7 @@ Partial Public Class NINA
             StatusLbl1.Text = ">Autofocus< not numeric; change your entry, please"
             Autofocus1.Focus()
         Else
-            If Mid(Autofocus1.Text, 1, 1) < "0" Or Mid(Autofocus1.Text, 1, 2) > "5" Then
+            If Mid(Autofocus1.Text, 1, 1) < "0" Or Mid(Autofocus1.Text, 1, 1) > "5" Then
                 StatusLbl1.Text = ">Autofocus<: Values between 0 and 5 allowed; change your entry, please"
                 Autofocus1.Focus()
             End If
@@ -103,7 +103,7 @@ Partial Public Class NINA
             StatusLbl1.Text = ">Autofocus< not numeric; change your entry, please"
             Autofocus2.Focus()
         Else
-            If Mid(Autofocus2.Text, 1, 1) < "0" Or Mid(Autofocus2.Text, 1, 2) > "5" Then
+            If Mid(Autofocus2.Text, 1, 1) < "0" Or Mid(Autofocus2.Text, 1, 1) > "5" Then
                 StatusLbl1.Text = ">Autofocus<: Values between 0 and 5 allowed; change your entry, please"
                 Autofocus2.Focus()
             End If
@@ -124,7 +124,7 @@ Partial Public Class NINA
             StatusLbl1.Text = ">Autofocus< not numeric; change your entry, please"
             Autofocus3.Focus()
         Else
-            If Mid(Autofocus3.Text, 1, 1) < "0" Or Mid(Autofocus3.Text, 1, 2) > "5" Then
+            If Mid(Autofocus3.Text, 1, 1) < "0" Or Mid(Autofocus3.Text, 1, 1) > "5" Then
                 StatusLbl1.Text = ">Autofocus<: Values between 0 and 5 allowed; change your entry, please"
                 Autofocus3.Focus()
             End If
@@ -146,7 +146,7 @@ Partial Public Class NINA
             StatusLbl1.Text = ">Autofocus< not numeric; change your entry, please"
             Autofocus4.Focus()
         Else
-            If Mid(Autofocus4.Text, 1, 1) < "0" Or Mid(Autofocus4.Text, 1, 2) > "5" Then
+            If Mid(Autofocus4.Text, 1, 1) < "0" Or Mid(Autofocus4.Text, 1, 1) > "5" Then
                 StatusLbl1.Text = ">Autofocus<: Values between 0 and 5 allowed; change your entry, please"
                 Autofocus4.Focus()
             End If
