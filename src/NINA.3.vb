@@ -145,7 +145,7 @@ L2:
         SerialB = DateTime.Now
         ' The time stamp goes down to seconds, so the screenshots in the archive folder get
         ' distinct names.
-        vgldat2 = Format(SerialB, "yyyy-MM-dd-hh-mm-ss")
+        vgldat2 = Format(SerialB, "yyyy-MM-dd-HH-mm-ss")
         ' This captures whichever form is active. When the button on this window is clicked, that
         ' is this window.
         Dim form As Form = Form.ActiveForm
@@ -155,7 +155,7 @@ L2:
             form.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
             ' ordnerarchiv must end with a path separator because the file name is appended to it
             ' directly.
-            bmp.Save(ordnerarchiv & "NINA_" & Trim(vgldat2) & ".jpg")
+            bmp.Save(ordnerarchiv & "NINA_" & Trim(vgldat2) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         StatusLbl1.Text = "N.I.N.A. Hardcopy saved to: " & ordnerarchiv & "NINA_" & Trim(vgldat2) & ".jpg"
     End Sub
