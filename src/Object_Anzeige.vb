@@ -54,6 +54,7 @@ Public Class Object_Anzeige
             mpecfile = MPCAT_Details.mpecfile
         Else
             Me.Close()
+            Return
         End If
 
         ' Each origin flag is consumed here: it is reset to three blanks so the next Load does not
@@ -218,7 +219,7 @@ Public Class Object_Anzeige
                                 If i2 > 0 Then
                                     objektname2 = Mid(z120, i + 6, i2 - i - 6)
                                 End If
-                                Do Until Mid(z120, 1, 13) = "Observations:"
+                                Do Until Mid(z120, 1, 13) = "Observations:" Or objReader2_object.Peek() = -1
                                     z120 = objReader2_object.ReadLine()
                                     If Mid(z120, 1, 13) <> "Observations:" Then
                                         e = e + 1 : a1(e) = z120
@@ -238,7 +239,7 @@ Public Class Object_Anzeige
                             e = e + 1 : a1(e) = " "
                             e = e + 1 : a1(e) = z120
                             e = e + 1 : a1(e) = " "
-                            Do Until Mid(z120, 1, 10) = "Ephemeris:"
+                            Do Until Mid(z120, 1, 10) = "Ephemeris:" Or objReader2_object.Peek() = -1
                                 z120 = objReader2_object.ReadLine()
                                 If Mid(z120, 1, 10) <> "Ephemeris:" Then
                                     e = e + 1 : a1(e) = z120
@@ -377,7 +378,7 @@ Public Class Object_Anzeige
                                 If i2 > 0 Then
                                     objektname2 = Mid(z120, i + 6, i2 - i - 6)
                                 End If
-                                Do Until Mid(z120, 1, 13) = "Observations:"
+                                Do Until Mid(z120, 1, 13) = "Observations:" Or objReader2_object.Peek() = -1
                                     z120 = objReader2_object.ReadLine()
                                     If Mid(z120, 1, 13) <> "Observations:" Then
                                         e = e + 1 : a1(e) = z120
@@ -393,7 +394,7 @@ Public Class Object_Anzeige
                             e = e + 1 : a1(e) = " "
                             e = e + 1 : a1(e) = z120
                             e = e + 1 : a1(e) = " "
-                            Do Until Mid(z120, 1, 10) = "Ephemeris:"
+                            Do Until Mid(z120, 1, 10) = "Ephemeris:" Or objReader2_object.Peek() = -1
                                 z120 = objReader2_object.ReadLine()
                                 If Mid(z120, 1, 10) <> "Ephemeris:" Then
                                     e = e + 1 : a1(e) = z120
@@ -607,6 +608,7 @@ Public Class Object_Anzeige
 
         If sdummy = "02" Then
             monatsende = vgldatpub + ".28"
+            If DateTime.IsLeapYear(CInt(Mid(vgldatpub, 1, 4))) Then monatsende = vgldatpub + ".29"
         End If
 
         SerialC = DateTime.Parse(monatstart)
@@ -1109,8 +1111,9 @@ TagaA:
 
         Dim isNum As Object
 
-        ' Cancel or an empty entry returns an empty string, which is not numeric, so the prompt
-        ' appears again. The loop ends only with a value in range.
+        ' Cancel or an empty entry returns an empty string, which ends the entry without a change.
+        ' Other text that is not numeric brings the prompt back; the loop ends with a value in range.
+        If result3 = "" Then Exit Sub
         isNum = IsNumeric(result3)
         If isNum = False Then
             MessageBox.Show("Only numerical values are valid, please repeat your entry")
