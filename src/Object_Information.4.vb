@@ -237,6 +237,7 @@ jump80:
                 If Mid(a1(b), 1, 3) = "MPL" Then
 
                     sdummy = Mid(a1(b), 5, 10)
+                    uncer = " "
 
                     For e1 = 1 To e
                         If sdummy = Mid(c1(e1), 10, 10) Then
@@ -819,6 +820,10 @@ jump80:
 
                     Catch ex As Exception
                         fehler = 15
+                        f = 0
+                        comdat = ""
+                        obs = "   "
+                        obstext = ""
                     End Try
 
                     If fehler <> 15 Then
@@ -1052,20 +1057,21 @@ jump80:
                     lastdat = "          "
                     obstext = "                                                  "
                     ordner = RTrim(ordner4) & Trim(obj) & "_obs.txt"
-                    ' There is no existence check here. FileMode.Open throws if the comet has no
-                    ' observation file in ordner4.
-                    Dim objObsCFile As New System.IO.FileStream(ordner, IO.FileMode.Open)
-                    Dim objObsCReader As New System.IO.StreamReader(objObsCFile)
-                    Do While objObsCReader.Peek() <> -1
-                        z120 = objObsCReader.ReadLine
-                        If Mid(z120, 30, 3) <> "   " Then
-                            g = g + 1
-                            obs = Mid(z120, 30, 3)
+                    ' If the comet has no observation file in ordner4, nothing is read here.
+                    If System.IO.File.Exists(ordner) = True Then
+                        Dim objObsCFile As New System.IO.FileStream(ordner, IO.FileMode.Open)
+                        Dim objObsCReader As New System.IO.StreamReader(objObsCFile)
+                        Do While objObsCReader.Peek() <> -1
+                            z120 = objObsCReader.ReadLine
+                            If Mid(z120, 30, 3) <> "   " Then
+                                g = g + 1
+                                obs = Mid(z120, 30, 3)
 
-                            lastdat = Mid(z120, 10, 10)
-                        End If
-                    Loop
-                    objObsCReader.Close()
+                                lastdat = Mid(z120, 10, 10)
+                            End If
+                        Loop
+                        objObsCReader.Close()
+                    End If
 
                     ' The report's observer replaces the file's last observer only when the report
                     ' date is later. This is a string comparison, so both dates must share one
