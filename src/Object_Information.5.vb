@@ -186,6 +186,7 @@ Partial Public Class Object_Information
             Me.Invoke(New procedureAktObs(AddressOf RefreshObjectInformation))
         Else
             Laden()
+            If fehler <> 0 Then Exit Sub
             Templateladen()
             Liste_fuellen()
             objinfo()
@@ -206,9 +207,11 @@ Partial Public Class Object_Information
             ' this call from RefreshObjectInformation.
             neocpchk = True
             Laden()
-            Templateladen()
-            Liste_fuellen()
-            objinfo()
+            If fehler = 0 Then
+                Templateladen()
+                Liste_fuellen()
+                objinfo()
+            End If
             neocpchk = False
         End If
     End Sub
@@ -344,6 +347,7 @@ Partial Public Class Object_Information
                 MessageBox.Show("Make the settings For Folder And file Structure first, please!")
                 objReader.Close()
                 Me.Close()
+                Exit Sub
             End If
 
             ' Each value sits at a fixed column right after its tag and is padded. Here "<drive>"
@@ -395,13 +399,15 @@ Partial Public Class Object_Information
         StatusActObs.Text = "Active observatory: " + s_obsactiv
 
         d9 = 0
-            ordner = RTrim(ordner3) + "JPL_ALL_" + s_obsactiv + ".txt"
+        ordner = RTrim(ordner3) + "JPL_ALL_" + s_obsactiv + ".txt"
+        If File.Exists(ordner) Then
             Dim objReader13 As New StreamReader(New FileStream(ordner, IO.FileMode.Open))
             Do While objReader13.Peek <> -1
                 z2 = objReader13.ReadLine
                 d9 = d9 + 1
                 m1(d9) = z2
             Loop : objReader13.Close()
+        End If
 
         ' sdummy is reused as a flag: " " means the download succeeded and the file can be read.
         sdummy = " "
