@@ -266,7 +266,8 @@ label1:
 
         defaultValue = Trim(Str(WAheight))
         answer = InputBox(message, title, defaultValue, -1, -1)
-        ' An empty answer, as from Cancel, is not numeric and leads back to the prompt.
+        ' An empty answer, as from Cancel, ends the entry without a change.
+        If answer = "" Then Exit Sub
         numeric = IsNumeric(answer)
         If numeric = False Then
             MessageBox.Show("Only numerical values are valid, please repeat your entry")
@@ -366,6 +367,7 @@ label2:
         DrawToBitmap(bmp, New Rectangle(0, 0, Width, Height))
         ' Print Bitmap
         e.Graphics.DrawImage(bmp, 0, 0)
+        bmp.Dispose()
     End Sub
     Private Sub But_MOID_Click(sender As System.Object, e As System.EventArgs) Handles But_MOID.Click
         ' The export file is written before the ranking window is shown.
