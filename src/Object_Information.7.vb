@@ -15,16 +15,16 @@ Partial Public Class Object_Information
     ''' </summary>
     Private Sub But_Print_Click(sender As Object, e As EventArgs) Handles But_Print.Click
         SerialX = Date.Now
-        ' hh is the 12-hour clock with no AM/PM, so a run at 13:05:09 stamps ...-01-05-09, the
-        ' same as one at 01:05:09, and both runs share file names.
-        vgldat2 = Format(SerialX, "yyyy-MM-dd-hh-mm-ss")
+        ' HH is the 24-hour clock, so a run at 13:05:09 stamps ...-13-05-09 and a run at
+        ' 01:05:09 stamps ...-01-05-09, giving each run its own file names.
+        vgldat2 = Format(SerialX, "yyyy-MM-dd-HH-mm-ss")
         ' ActiveForm is the application's focused form, so the screenshot shows this form only
         ' while it has focus. It is Nothing when the application is not active.
         Dim formX As Form = ActiveForm
 
         Using bitmap As New Bitmap(formX.Width, formX.Height)
             formX.DrawToBitmap(bitmap, New Rectangle(0, 0, bitmap.Width, bitmap.Height))
-            bitmap.Save(ordnerarchiv & "ObjectInformation_" & Trim(vgldat2) & ".jpg")
+            bitmap.Save(ordnerarchiv & "ObjectInformation_" & Trim(vgldat2) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End Using
 
         ' Fixed-width layout. A column 0 value shorter than 3 characters gets a space on both
@@ -243,7 +243,7 @@ Partial Public Class Object_Information
                     If artikel.SubItems(j).ForeColor = Color.ForestGreen Then farbe = "#00FF00"
                     If artikel.SubItems(j).ForeColor = Color.Blue Then farbe = "#00FFFF"
                     text1 = Mid(http(i4), 1, 19) _
-                            & "<font color=""" & farbe & """<span lang=""de"">" & RTrim(artikel.SubItems(j).Text) _
+                            & "<font color=""" & farbe & """><span lang=""de"">" & RTrim(artikel.SubItems(j).Text) _
                             & "</span></font></td>"
                     http(i4) = text1
                     i4 += 1
@@ -265,7 +265,7 @@ Partial Public Class Object_Information
                     End If
 
                     text1 = Mid(http(i4), 1, 20) _
-                            & "<font color=""" & farbe & """<span lang=""de"">" & RTrim(artikel.SubItems(j).Text) _
+                            & "<font color=""" & farbe & """><span lang=""de"">" & RTrim(artikel.SubItems(j).Text) _
                             & "</span></font></td>"
                     http(i4) = text1
                     i4 += 1
@@ -290,7 +290,7 @@ Partial Public Class Object_Information
                     If moidn < 0.0005 Then farbe = "#CC0000"
 
                     text1 = Mid(http(i4), 1, 19) _
-                            & "<font color=""" & farbe & """<span lang=""de"">" & RTrim(artikel.SubItems(j).Text) _
+                            & "<font color=""" & farbe & """><span lang=""de"">" & RTrim(artikel.SubItems(j).Text) _
                             & "</span></font></td>"
                     http(i4) = text1
                     i4 += 1
@@ -310,7 +310,7 @@ Partial Public Class Object_Information
                     If artikel.SubItems(j).ForeColor = Color.BlueViolet Then farbe = "#CC00FF"
 
                     text1 = Mid(http(i4), 1, 19) _
-                            & "<font color=""" & farbe & """<span lang=""de"">" & RTrim(artikel.SubItems(j).Text) _
+                            & "<font color=""" & farbe & """><span lang=""de"">" & RTrim(artikel.SubItems(j).Text) _
                             & "</span></font></td>"
                     http(i4) = text1
                     i4 += 1
@@ -400,7 +400,7 @@ Partial Public Class Object_Information
         Dim sr2 As FileStream = New FileStream(ordner, FileMode.Create)
         Dim sw As StreamWriter = New StreamWriter(sr2)
 
-        For i = 1 To i4
+        For i = 1 To i4 - 1
             set80 = http(i)
             sw.WriteLine(set80)
         Next
