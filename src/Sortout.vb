@@ -343,8 +343,9 @@ Public Class Sortout
             Dim wert2 = "Set the height of the window"
             Dim wert3 = Trim(Str(WAheight))
             Dim wert6 = InputBox(wert1, wert2, wert3)
-            ' An empty reply, as from Cancel, is not numeric, so the prompt repeats until a value
-            ' in range is entered.
+            ' An empty reply, as from Cancel, ends the action. Other replies repeat the prompt
+            ' until a value in range is entered.
+            If wert6 = "" Then Exit Sub
             Dim wert7 = IsNumeric(wert6)
             If wert7 = False Then
                 MessageBox.Show("Only numerical values are valid, please repeat your entry")
@@ -419,7 +420,7 @@ Public Class Sortout
             Me.Invoke(Sub() RefreshSortout())
         Else
             Laden()
-            Liste_fuellen()
+            If fehler = 0 Then Liste_fuellen()
         End If
 
 
