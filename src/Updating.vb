@@ -99,60 +99,63 @@ Public Class Updating
 
         Lbl_obs.Text = "   "
 
-        Do Until settolese2.Peek = -1
+        Try
+            Do Until settolese2.Peek = -1
 
-            set80 = settolese2.ReadLine()
-            i1 = i1 + 1
-            tset(i1) = set80
+                set80 = settolese2.ReadLine()
+                i1 = i1 + 1
+                tset(i1) = set80
 
-            If s_obsselect = "   " And Mid(set80, 1, 8) = ". folder" And Mid(set80, 77, 4) <> "done" Then
-                StatusLbl1.Text = "Save the settings for Folder and file structure first, please!"
-                MessageBox.Show("Save the settings For Folder And file Structure first, please!")
-                Call settolese2.Close()
-                fehler = 1
-                GoTo ende3
-            End If
+                If s_obsselect = "   " And Mid(set80, 1, 8) = ". folder" And Mid(set80, 77, 4) <> "done" Then
+                    StatusLbl1.Text = "Save the settings for Folder and file structure first, please!"
+                    MessageBox.Show("Save the settings For Folder And file Structure first, please!")
+                    Call settolese2.Close()
+                    fehler = 1
+                    GoTo ende3
+                End If
 
-            If Mid(set80, 1, 7) = "<drive>" Then
-                s_drive = Mid(set80, 8, 10)
-            End If
-            If Mid(set80, 1, 12) = "<basefolder>" Then
-                s_basefolder = Mid(set80, 13, 20)
-            End If
-            If Mid(set80, 1, 9) = "<downast>" Then
-                s_downast = Mid(set80, 10, 20)
-            End If
-            If Mid(set80, 1, 11) = "<downcomet>" Then
-                s_downcomet = Mid(set80, 12, 20)
-            End If
-            If Mid(set80, 1, 11) = "<dailyplan>" Then
-                s_dailyplan = Mid(set80, 12, 20)
-            End If
+                If Mid(set80, 1, 7) = "<drive>" Then
+                    s_drive = Mid(set80, 8, 10)
+                End If
+                If Mid(set80, 1, 12) = "<basefolder>" Then
+                    s_basefolder = Mid(set80, 13, 20)
+                End If
+                If Mid(set80, 1, 9) = "<downast>" Then
+                    s_downast = Mid(set80, 10, 20)
+                End If
+                If Mid(set80, 1, 11) = "<downcomet>" Then
+                    s_downcomet = Mid(set80, 12, 20)
+                End If
+                If Mid(set80, 1, 11) = "<dailyplan>" Then
+                    s_dailyplan = Mid(set80, 12, 20)
+                End If
 
-            ordner1 = RTrim(s_drive)
-            ordner2 = RTrim(ordner1) & RTrim(s_basefolder)
-            ordner3 = RTrim(ordner2) & RTrim(s_downast)
-            ordner4 = RTrim(ordner2) & RTrim(s_downcomet)
-            ordnerplanning = RTrim(ordner2) & RTrim(s_dailyplan)
+                ordner1 = RTrim(s_drive)
+                ordner2 = RTrim(ordner1) & RTrim(s_basefolder)
+                ordner3 = RTrim(ordner2) & RTrim(s_downast)
+                ordner4 = RTrim(ordner2) & RTrim(s_downcomet)
+                ordnerplanning = RTrim(ordner2) & RTrim(s_dailyplan)
 
-            If Mid(set80, 1, 13) = "<observatory>" Then
-                Lbl_obs.Text = Mid(set80, 14, 3)
-                Call ObservatoryCheck()
-            End If
+                If Mid(set80, 1, 13) = "<observatory>" Then
+                    Lbl_obs.Text = Mid(set80, 14, 3)
+                    Call ObservatoryCheck()
+                End If
 
-            If Mid(set80, 1, 10) = "<latitude>" Then
-                s_latitude = Mid(set80, 11, 10)
-            End If
-            If Mid(set80, 1, 11) = "<longitude>" Then
-                s_longitude = Mid(set80, 12, 10)
-            End If
+                If Mid(set80, 1, 10) = "<latitude>" Then
+                    s_latitude = Mid(set80, 11, 10)
+                End If
+                If Mid(set80, 1, 11) = "<longitude>" Then
+                    s_longitude = Mid(set80, 12, 10)
+                End If
 
-            If Mid(set80, 1, 10) = "<ipgeokey>" Then
-                s_IPGeoKey = Mid(set80, 11, 32)
-            End If
+                If Mid(set80, 1, 10) = "<ipgeokey>" Then
+                    s_IPGeoKey = Mid(set80, 11, 32)
+                End If
 
-        Loop
-        Call settolese2.Close()
+            Loop
+        Finally
+            Call settolese2.Close()
+        End Try
 
         StatusLblZeit.Text = CStr(DateTime.Now)
         StatusActObs.Text = "Active observatory: " & s_obsactiv
