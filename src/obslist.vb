@@ -18,7 +18,6 @@ Public Class obslist
     Shared j2 As Integer
     Shared j3 As Integer
     Shared y As Integer
-    Shared laenge As Integer
     Shared z1 As Integer
     Shared tset(1000) As String
     Shared run As Integer
@@ -71,11 +70,10 @@ Public Class obslist
             If Mid(obs080, 1, 5) = "<pre>" Or Mid(obs080, 1, 4) = "Code" Or Mid(obs080, 1, 2) = "</" Then
             Else
                 a = a + 1
-                laenge = Len(obs080)
                 ' The code is in columns 1-3 and the name starts at column 31. A line of exactly
                 ' 30 characters gives an empty name.
                 obscode(a) = Mid(obs080, 1, 3)
-                obstext(a) = Mid(obs080, 31, laenge - 30)
+                obstext(a) = Mid(obs080, 31)
             End If
         Loop
         datei1.Close()
@@ -177,7 +175,7 @@ Public Class obslist
         ' blanks.
         ListBoxObs.Items.Clear()
         For j = 1 To 480
-            If olst(j) <> "   " Then
+            If olst(j) <> "   " And olst(j) <> "" Then
 
                 x2 = a
 
@@ -193,7 +191,7 @@ Public Class obslist
                 ListBoxObs.Items.Add(sdummy)
 
             End If
-            If olst(j) = "   " Then Exit For
+            If olst(j) = "   " Or olst(j) = "" Then Exit For
         Next
         Lbl_countnum.Text = ListBoxObs.Items.Count
     End Sub
