@@ -82,11 +82,11 @@ Partial Public Class CCDParameters
 
     Private Sub But_Print_Click(sender As Object, e As EventArgs) Handles But_Print.Click
         SerialB = Date.Now
-        vgldat2 = Format(SerialB, "yyyy-MM-dd-hh-mm-ss")
+        vgldat2 = Format(SerialB, "yyyy-MM-dd-HH-mm-ss")
         Dim frm As Form = Form.ActiveForm
         Using bmp As New Bitmap(frm.Width, frm.Height)
             frm.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
-            bmp.Save(ordnerarchiv & "CCDParameters_" & Trim(vgldat2) & ".jpg")
+            bmp.Save(ordnerarchiv & "CCDParameters_" & Trim(vgldat2) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         StatusLbl1.Text = "CCD parameters Hardcopy saved to: " & ordnerarchiv & "CCDParameters_" & Trim(vgldat2) & ".jpg"
     End Sub

@@ -197,11 +197,11 @@ Partial Public Class ExecuteSearch
     End Sub
 
     Private Sub But_Print_Click(sender As Object, e As EventArgs) Handles But_Print.Click
-        vgldat = Format(Date.Now, "yyyy-MM-dd-hh-mm-ss")
+        vgldat = Format(Date.Now, "yyyy-MM-dd-HH-mm-ss")
         Dim frm As Form = Form.ActiveForm
         Using bmp As New Bitmap(frm.Width, frm.Height)
             frm.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
-            bmp.Save(ordnerarchiv & "ExecuteSearch_" & vgldat & ".jpg")
+            bmp.Save(ordnerarchiv & "ExecuteSearch_" & vgldat & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         IO.File.WriteAllLines(ordnerarchiv & "ExecuteSearch_" & vgldat & ".txt", ListBox2.Items.Cast(Of String)())
         IO.File.WriteAllLines(ordnerarchiv & "ExecuteSearch_" & vgldat & ".csv", {"Field,RA,Dec"}.Concat(felder.Select(Function(f) f.Item1 & "," & hms(f.Item2) & "," & dms(f.Item3))))

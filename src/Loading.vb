@@ -294,11 +294,11 @@ Partial Public Class Loading
     End Sub
 
     Private Sub But_Print_Click(sender As Object, e As EventArgs) Handles But_Print.Click
-        vgldat2 = Format(Date.Now, "yyyy-MM-dd-hh-mm-ss")
+        vgldat2 = Format(Date.Now, "yyyy-MM-dd-HH-mm-ss")
         Dim frm As Form = Form.ActiveForm
         Using bmp As New Bitmap(frm.Width, frm.Height)
             frm.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
-            bmp.Save(ordnerarchiv & "Loading_" & Trim(vgldat2) & ".jpg")
+            bmp.Save(ordnerarchiv & "Loading_" & Trim(vgldat2) & ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         StatusLbl1.Text = "Loading Hardcopy saved to: " & ordnerarchiv & "Loading_" & Trim(vgldat2) & ".jpg"
     End Sub

@@ -31,13 +31,12 @@ Partial Public Class Revise
     Private Shared httperlaubt As String
     Private Sub But_Print_Click(sender As Object, e As EventArgs) Handles But_Print.Click
         SerialB = Date.Now
-        ' "hh" is the 12-hour clock, so a run at 21:05:07 gives "...-09-05-07" and can share a
-        ' name with one at 09:05:07.
-        vgldat2 = Format(SerialB, "yyyy-MM-dd-hh-mm-ss")
+        ' "HH" is the 24-hour clock, so a run at 21:05:07 gives "...-21-05-07".
+        vgldat2 = Format(SerialB, "yyyy-MM-dd-HH-mm-ss")
         Dim frm As Form = Form.ActiveForm
         Using bmp As New Bitmap(frm.Width, frm.Height)
             frm.DrawToBitmap(bmp, New Rectangle(0, 0, bmp.Width, bmp.Height))
-            bmp.Save(ordnerarchiv + "Revise_" + Trim(vgldat2) + ".jpg")
+            bmp.Save(ordnerarchiv + "Revise_" + Trim(vgldat2) + ".jpg", System.Drawing.Imaging.ImageFormat.Jpeg)
         End Using
         text1 = ""
         For Each it As ListViewItem In ListView.Items
@@ -140,7 +139,7 @@ Partial Public Class Revise
                     If it.SubItems(j).ForeColor = Color.DarkRed Or it.SubItems(j).ForeColor = Color.Firebrick Then : farbe = "#FF0000" : End If 'red neo
                     If it.SubItems(j).ForeColor = Color.ForestGreen Then : farbe = "#00FF00" : End If
                     If it.SubItems(j).ForeColor = Color.Blue Then : farbe = "#00FFFF" : End If
-                    text1 = Mid(http(i4), 1, 19) + "<font color=""" + farbe + """" + "<span lang=""de"">" + RTrim(it.SubItems(j).Text) + "</span></font></td>"
+                    text1 = Mid(http(i4), 1, 19) + "<font color=""" + farbe + """>" + "<span lang=""de"">" + RTrim(it.SubItems(j).Text) + "</span></font></td>"
                     http(i4) = text1
                     i4 = i4 + 1
                 ElseIf j >= 2 And j <= 19 Then
@@ -187,7 +186,7 @@ Partial Public Class Revise
         ordner = ordnerarchiv + "Revise_" + s_obsactiv + ".htm"
         Dim fs2 = New FileStream(ordner, FileMode.Create)
         Dim sw2 = New StreamWriter(fs2)
-        For i = 1 To i4
+        For i = 1 To i4 - 1
             set80 = http(i) : sw2.WriteLine(set80)
         Next
         sw2.Close()
