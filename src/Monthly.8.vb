@@ -342,6 +342,7 @@ Partial Public Class Monthly
         If minhoehen > hoehen Then Exit Sub
         Do
             Dim wert6 = InputBox("Enter a value between " & minhoehe & " and " & hoehe, "Set the height of the window", Trim(Str(WAheight)))
+            If wert6 = "" Then Exit Sub
             If Not IsNumeric(wert6) Then
                 MessageBox.Show("Only numerical values are valid, please repeat your entry")
             Else

@@ -494,7 +494,8 @@ InputWH:
         Dim Titel1 As Object = "Set the height of the window"
         Dim Vorgabe1 As Object = Trim(Str(WAheight))
         Dim wert1 As Object = InputBox(Mitteilung1, Titel1, Vorgabe1)
-        ' Cancel returns an empty string, which fails IsNumeric and brings the prompt back.
+        ' Cancel returns an empty string, which ends the entry without a change.
+        If wert1 = "" Then Exit Sub
         Dim num As Object = IsNumeric(wert1)
         If num = False Then
             MessageBox.Show("Only numerical values are valid, please repeat your entry")
