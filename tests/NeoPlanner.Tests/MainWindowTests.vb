@@ -51,6 +51,7 @@ Public Class MainWindowTests
                         h.Settings("K87Z99", " ", Camera)
                         File.WriteAllLines("C:\neosettings\settings_Z99.dat", h.ReadNeo("settings_K87.dat").Select(Function(l) l.Replace("Beta", "Gamma")))
                         h.ObsCodes("K87 Danish Observatory", "Z99 Clixby")
+                        File.AppendAllText("neo/ast/ObsCodes.txt", vbCrLf)
                         Dim main = h.Main()
                         Harness.CallPrivate(main, "loadsettings")
                         ' The start's own dialog chose a station; the menu opens the same window again.

@@ -48,6 +48,11 @@ Public Class ObjectInformationTests
                         Assert.Equal("", Trim(info.ListView.Items(1).SubItems(9).Text))
                         Assert.Contains("APO", info.ListView1.Items.Cast(Of ListViewItem)().Select(Function(r) Trim(r.SubItems(1).Text)))
                         Assert.Equal(4, File.ReadAllLines("neo/archiv/ObjectInformation.txt").Length)
+                        ' Without the JPL list and the comet's observations the list still fills.
+                        File.Delete("neo/ast/JPL_ALL_K87.txt")
+                        File.Delete("neo/comet/C2024A1_obs.txt")
+                        info.RefreshObjectInformation()
+                        Assert.Equal({"2024 AB1", "P21abcd", "C/2024 A1", "Park star 1"}, Rows(info))
                     End Sub)
     End Sub
 
@@ -103,7 +108,11 @@ Public Class ObjectInformationTests
                         Assert.Single(Directory.GetFiles("neo/archiv", "ObjectInformation_*.jpg"))
                         Assert.Single(Directory.GetFiles("neo/archiv", "ObjectInformation_*.txt"))
                         Assert.Equal(5, File.ReadAllLines(Directory.GetFiles("neo/archiv", "ObjectInformation_*.csv").Single()).Length)
-                        Assert.Contains("2024 AB1", File.ReadAllText("neo/archiv/ObjectInformation_K87.htm"))
+                        Dim htm = File.ReadAllLines("neo/archiv/ObjectInformation_K87.htm")
+                        Assert.Contains("2024 AB1", String.Join("", htm))
+                        Assert.DoesNotContain("""<span", String.Join("", htm))
+                        Assert.Equal("</body></html>", htm.Last())
+                        Assert.Equal({CByte(&HFF), CByte(&HD8)}, File.ReadAllBytes(Directory.GetFiles("neo/archiv", "ObjectInformation_*.jpg").Single()).Take(2).ToArray())
                         Assert.Contains("ObjectInformation_K87.htm", h.Uploaded())
                     End Sub)
     End Sub
@@ -135,6 +144,10 @@ Public Class ObjectInformationTests
                         h.Typed.Enqueue("870")
                         info.But_WA.PerformClick()
                         Assert.Contains(Harness.Line("<WAobjinf>", "0870"), h.ReadNeo("settings_K87.dat"))
+                        ' Cancel ends the entry: no second prompt.
+                        h.Answers.Enqueue(DialogResult.Cancel)
+                        info.But_WA.PerformClick()
+                        Assert.DoesNotContain("Only numerical values are valid, please repeat your entry", h.Said)
                         Dim shown = info.ListView1.Visible
                         info.But_orbit.PerformClick()
                         Assert.NotEqual(shown, info.ListView1.Visible)
@@ -158,6 +171,10 @@ Public Class ObjectInformationTests
                         h.Typed.Enqueue("870")
                         anzeige.But_WA.PerformClick()
                         Assert.Contains(Harness.Line("<WAobjdet>", "0870"), h.ReadNeo("settings_K87.dat"))
+                        ' A circular cut off after its observer details still shows them.
+                        File.WriteAllLines("neo/obs/MPEC_2024_05_01.txt", {"M.P.E.C. 2024-J01", "2024 JA1", "Observer details:", "K87 Danish Observatory."})
+                        Harness.CallPrivate(daily, "ListView_MouseDoubleClick", daily.ListView, New MouseEventArgs(MouseButtons.Left, 2, 5, 5, 0))
+                        Assert.Contains("K87 Danish Observatory.", anzeige.ListView3.Items.Cast(Of ListViewItem)().Select(Function(r) Trim(r.SubItems(1).Text)))
                     End Sub)
     End Sub
 

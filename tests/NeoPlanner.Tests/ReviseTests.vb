@@ -169,6 +169,9 @@ Public Class ReviseTests
                         Assert.Single(Directory.GetFiles("neo/archiv", "Revise_*.txt"))
                         Dim csv = File.ReadAllLines(Directory.GetFiles("neo/archiv", "Revise_*.csv").Single())
                         Assert.StartsWith("001,""2024 AB1"",""2024.05.01"",""21:35""", csv(1))
+                        Dim htm = File.ReadAllLines("neo/archiv/Revise_K87.htm")
+                        Assert.DoesNotContain("""<span", String.Join("", htm))
+                        Assert.Equal("</body></html>", htm.Last())
                         Assert.Contains("Revise_K87.htm", h.Uploaded())
                     End Sub)
     End Sub
