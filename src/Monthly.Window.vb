@@ -341,7 +341,7 @@ Partial Public Class Monthly
 
     End Sub
 
-    Private Sub Observations_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub Monthly_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Me.Cursor = Cursors.WaitCursor
 

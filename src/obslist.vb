@@ -47,7 +47,7 @@ Public Class obslist
     Shared fehler As Integer
 
 
-    Private Sub Form2_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub obslist_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         z1 = 0
         Laden()
         ' Laden sets ordner3, the folder of ObsCodes.txt. On error it is not set, so loading stops
