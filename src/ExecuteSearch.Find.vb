@@ -63,9 +63,9 @@ Partial Public Class ExecuteSearch
         End If
 
         ' A window starting within an hour of 0h gets only this wrap test and skips the plain
-        ' range comparison below.
+        ' range comparison below; a star that the blocks above stored already is not stored again.
         If e2 < 3600 Or e2 > 82800 Then
-            If d2 < 3600 Or d2 > 82800 Then
+            If (d2 < 3600 Or d2 > 82800) And star(y) <> z100 Then
                 y = y + 1
                 star(y) = z100
             End If

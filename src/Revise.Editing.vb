@@ -764,8 +764,15 @@ Partial Public Class Revise
         Anzahl = Val(Posi)
         Defaultx = Str(Anzahl)
 
-        Anzahl = InputBox(Objekt, "  To which position should the object " + Objekt + " be moved? ",
+        ' A cancelled or non-numeric answer fails the conversion to Integer; gleich = "X" tells the
+        ' M key handler to skip writing.
+        Try
+            Anzahl = InputBox(Objekt, "  To which position should the object " + Objekt + " be moved? ",
                                                                        Defaultx)
+        Catch ex As Exception
+            gleich = "X"
+            Exit Sub
+        End Try
 
         If Anzahl = posin Then
             gleich = "X"

@@ -111,6 +111,7 @@ Public Class ExecuteSearchTests
                         search.Decz.Text = "+000000"
                         search.But_Execute.PerformClick()
                         Assert.Equal(Color.White.ToArgb(), CType(search.PictureBox1.Image, Bitmap).GetPixel(299, 250).ToArgb())
+                        Assert.Equal(1, CInt(Harness.Field(search, "y")))
                         Assert.Equal(rot, Pixels(search, Color.Red))
                     End Sub)
     End Sub

@@ -96,6 +96,9 @@ Public Class ReviseTests
                         h.Typed.Enqueue("1")
                         Key(revise, 0, Keys.C)
                         Assert.Equal(2, Names(revise).Count(Function(n) n.EndsWith("C/2024 A1")))
+                        ' A cancelled position moves nothing and plans nothing again.
+                        h.Typed.Enqueue("")
+                        Key(revise, 0, Keys.M)
                         Assert.Equal(4, h.LoaderLog().Length)
                         Assert.All(h.LoaderLog(), Sub(l) Assert.Equal("OrchestratescriptLoad.exe C:\neosettings\settings_K87.dat", l))
                     End Sub)
